@@ -1,0 +1,44 @@
+Module ModUmwandlung
+    Private wo As Integer, ges As Integer
+    ''' <summary>
+    ''' Only the first comma becomes a point, so "12,50" gives "12.50"; empty input gives "0".
+    ''' </summary>
+    Public Function ChangeKomma(Komma) As Object    ' von Komma zu .                 '6.5.15
+        If InStr(1, Komma, ",", vbBinaryCompare) > 0 Then
+            wo = InStr(1, Komma, ",", vbBinaryCompare)
+            ges = Len(Komma)
+            Return Left(Komma, wo - 1) & "." & Right(Komma, ges - wo)
+        Else
+            Return IIf(Komma <> "", Komma, "0")
+        End If
+    End Function
+    ''' <summary>
+    ''' Only the first apostrophe is replaced; any later ones stay.
+    ''' </summary>
+    Public Function ChangeApostroph(Apostroph) As Object    ' von ' zu ’                 '6.5.15
+        If InStr(1, Apostroph, "'", vbBinaryCompare) > 0 Then
+            wo = InStr(1, Apostroph, "'", vbBinaryCompare)
+            ges = Len(Apostroph)
+            Return Left(Apostroph, wo - 1) & "’" & Right(Apostroph, ges - wo)
+        Else
+            Return IIf(Apostroph <> "", Apostroph, "")
+        End If
+    End Function
+    ''' <summary>
+    ''' Zero padding keeps the result at eight characters in yyyyMMdd order, so stored dates sort
+    ''' correctly as text.
+    ''' </summary>
+    Public Function GetGlobalDate(ByVal givenDatum As DateTime) As String
+        Dim tag As String = Format(givenDatum.Day, "00")
+        Dim monat As String = Format(givenDatum.Month, "00")
+        Dim jahr As String = Format(givenDatum.Year, "0000")
+        Return jahr & monat & tag
+    End Function
+    Public Function StringToDate(ByVal givenString As String) As DateTime
+        Dim culture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentCulture
+        ' Inverse of GetGlobalDate; anything but eight digits in that pattern throws a
+        ' FormatException.
+        Dim datum As DateTime = DateTime.ParseExact(givenString, "yyyyMMdd", culture)
+        Return datum
+    End Function
+End Module
