@@ -943,8 +943,7 @@ Partial Class Frm01Main
         Me.ReSize2.Tag = Nothing
         'GroupBox4
         Me.GroupBox4.BackColor = System.Drawing.Color.Orange
-        Me.GroupBox4.Controls.Add(Me.GroupBox2)
-        Me.GroupBox4.Controls.Add(Me.TbTitel)
+                Me.GroupBox4.Controls.Add(Me.TbTitel)
         Me.GroupBox4.Controls.Add(Me.Label12)
         Me.GroupBox4.Controls.Add(Me.TbDBname)
         Me.GroupBox4.Controls.Add(Me.Label30)
@@ -1563,6 +1562,7 @@ Partial Class Frm01Main
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.TxtLfNr)
         Me.Controls.Add(Me.GroupBox4)
+        Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.MenuStrip2)
         Me.Controls.Add(Me.LblWait)

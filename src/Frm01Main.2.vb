@@ -249,7 +249,7 @@ Partial Public Class Frm01Main
         Hilfedatei()
         hlpCHMlocal.HelpNamespace = MyHelpFile
     End Sub
-    Private Sub CmdImport_Click(sender As Object, e As EventArgs)
+    Private Sub CmdImport_Click(sender As Object, e As EventArgs) Handles CmdImport.Click, KeyImport.Click, KeyImport2.Click
 
         Suchfilter = GetCaption(idLang, "L59") & "(*.fcp)|*.fcp|" & GetCaption(idLang, "L60") & "(*.Cdb)|*.Cdb"
         Call ImportBook()
@@ -282,14 +282,14 @@ Partial Public Class Frm01Main
             LblDB.Text = GetCaption(idLang, "db") & " = " & OrtEigBooks & "\" & AktualDB
         End If
     End Sub
-    Private Sub ButLangSave_Click(sender As Object, e As EventArgs)
+    Private Sub ButLangSave_Click(sender As Object, e As EventArgs) Handles ButLangSave.Click
         GPLanguage.Visible = False
         CaptionMenu()
         GroupBox1.Visible = True : GroupBox1.Location = New Point(CInt((a - GroupBox1.Width) / 2), CInt((m - GroupBox1.Height) / 2))
         CaptionMenu()
         MenuFlags()
     End Sub
-    Private Sub CmdWeiter1_Click(sender As Object, e As EventArgs)
+    Private Sub CmdWeiter1_Click(sender As Object, e As EventArgs) Handles CmdWeiter1.Click
         neuesBuch = 1
         GroupBox1.Visible = False
         ' With Puk above 2, the stored name and address are copied in and the name entry step is
@@ -307,7 +307,7 @@ Partial Public Class Frm01Main
         ResizeMich()
         TbName1.Focus()
     End Sub
-    Private Sub CmdWeiter2_Click_1(sender As Object, e As EventArgs)
+    Private Sub CmdWeiter2_Click_1(sender As Object, e As EventArgs) Handles CmdWeiter2.Click
         ' All six fields are required. Focus goes to the first empty one and nothing is stored
         ' until all are filled.
         If TbName1.Text = "" Then TbName1.Focus() : Exit Sub
@@ -328,31 +328,31 @@ Partial Public Class Frm01Main
         CaptionMenu()
         ResizeMich()
     End Sub
-    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TbName1.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbName2.Focus()
     End Sub
-    Private Sub TextBox2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox2_KeyDown(sender As Object, e As KeyEventArgs) Handles TbName2.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbMail.Focus()
     End Sub
-    Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TbMail.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbStreet.Focus()
     End Sub
-    Private Sub TextBox4_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox4_KeyDown(sender As Object, e As KeyEventArgs) Handles TbStreet.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbORT.Focus()
     End Sub
-    Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs) Handles TbORT.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbPLZ.Focus()
     End Sub
-    Private Sub TextBox6_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox6_KeyDown(sender As Object, e As KeyEventArgs) Handles TbPLZ.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : CmdWeiter2.Focus()
     End Sub
-    Private Sub TbDBname_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TbDBname_KeyDown(sender As Object, e As KeyEventArgs) Handles TbDBname.KeyDown
         ' This runs on every key event before the Enter test. A forbidden file-name character
         ' clears the whole box as soon as it appears.
         If InStr(1, TbDBname.Text, ".", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, "<", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, ">", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, "?", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, Chr(34), CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, ":", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, "|", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, Chr(92), CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, "/", CompareMethod.Text) <> 0 Or InStr(1, TbDBname.Text, "*", CompareMethod.Text) <> 0 Then
@@ -362,7 +362,7 @@ Partial Public Class Frm01Main
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbTitel.Focus()
     End Sub
-    Private Sub TbTitel_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TbTitel_KeyDown(sender As Object, e As KeyEventArgs) Handles TbTitel.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : CmdMakeDB.Focus()
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class Frm01Main
     ''' Backs up the open book into a new time-stamped subfolder of a folder the user picks, and
     ''' remembers that folder in the book.
     ''' </summary>
-    Private Sub KeyBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyBackup.Click
         Dim fnn As Integer
         Dim fn As String
         Dim fnP As String
@@ -59,7 +59,7 @@ Partial Public Class Frm01Main
         End If
     End Sub
 
-    Private Sub KeyPasswort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyPasswort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyPasswort.Click
         ' An empty pws means the book has no password yet, so one is created instead of changed.
         If pws = "" Then
             Frm04NewPW.ShowDialog()
@@ -68,7 +68,7 @@ Partial Public Class Frm01Main
         End If
     End Sub
 
-    Private Sub KeyNetzwerk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyNetzwerk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyNetzwerk.Click
         SearchTitel = GetCaption(idLang, "root") & " :" & vbNewLine & OrtEigDat & "CashBooks"
         SearchFolder()
         If ph <> "" Then
@@ -81,27 +81,27 @@ Partial Public Class Frm01Main
         End If
     End Sub
 
-    Private Sub KeyCalc_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KeyCalc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KeyCalc.Click
         Process.Start("calc.exe")
     End Sub
 
-    Private Sub KeyTeamViewerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KeyTeamViewerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KeyTeamViewerToolStripMenuItem.Click
         FrmTeamViewer.ShowDialog()
     End Sub
 
-    Private Sub KeyNeuesB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyNeuesB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyNeuesB.Click
         Frm03NewBook.ShowDialog()
     End Sub
 
-    Private Sub KeyBuchT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyBuchT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyBuchT.Click
         Frm02Buchtitel.ShowDialog()
     End Sub
 
-    Private Sub KeyBuchL_Click(sender As Object, e As EventArgs)
+    Private Sub KeyBuchL_Click(sender As Object, e As EventArgs) Handles KeyBuchL.Click
         Frm04DBrenameDelete.ShowDialog()
     End Sub
 
-    Private Sub Extras_Click(sender As Object, e As EventArgs)
+    Private Sub Extras_Click(sender As Object, e As EventArgs) Handles Extras.Click
 
         Try
             'Aktuelle Kassenbuch Version der Website aus WebBrowser1 lesen
@@ -110,7 +110,7 @@ Partial Public Class Frm01Main
         Catch ex As Exception
         End Try
         ' An empty or unset version disables the update item.
-        If Left(newVersion, 1) = "" Then
+        If Strings.Left(newVersion, 1) = "" Then
             KeyUpdate.Text = "Update - " + GetCaption(idLang, "70")
             KeyUpdate.Enabled = False
             Exit Sub
@@ -127,11 +127,11 @@ Partial Public Class Frm01Main
         End If
     End Sub
 
-    Private Sub KeyHelp_Click_1(sender As Object, e As EventArgs)
+    Private Sub KeyHelp_Click_1(sender As Object, e As EventArgs) Handles KeyHelp.Click
         System.Diagnostics.Process.Start(MyHelpFile)
     End Sub
 
-    Private Sub KeyWWW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyWWW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Keywww.Click
         If idLang = "de" Then
             httpBef = "http://www.vendor.example/de/kassenbuch/beschreibung.html"
         Else
@@ -140,7 +140,7 @@ Partial Public Class Frm01Main
         System.Diagnostics.Process.Start(httpBef)
     End Sub
 
-    Private Sub KeyMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyMail.Click
         If idLang = "de" Then
             httpBef = "mailto:software@vendor.example"
         Else
@@ -149,7 +149,7 @@ Partial Public Class Frm01Main
         System.Diagnostics.Process.Start(httpBef)
     End Sub
 
-    Private Sub KeyRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyRegister.Click
         If idLang = "de" Then
             httpBef = "http://www.vendor.example/de/kassenbuch/registrierung.html"
         Else
@@ -158,11 +158,11 @@ Partial Public Class Frm01Main
         System.Diagnostics.Process.Start(httpBef)
     End Sub
 
-    Private Sub KeyRegSchlEin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyRegSchlEin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyRegSchlEin.Click
         Frm03RegEingeben.ShowDialog()
     End Sub
 
-    Private Sub KeyUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KeyUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyUpdate.Click
         If idLang = "de" Then
             httpBef = "http://www.vendor.example/de/kassenbuch/download.html"
         Else
@@ -171,7 +171,7 @@ Partial Public Class Frm01Main
         System.Diagnostics.Process.Start(httpBef)
     End Sub
 
-    Private Sub KeyBuchw_Click_1(sender As Object, e As EventArgs)
+    Private Sub KeyBuchw_Click_1(sender As Object, e As EventArgs) Handles KeyBuchw.Click
         ' Toggles the second grid, which is only shown when it has rows.
         If g2.Visible = False And g2.RowCount > 0 Then
             CheckFCP()
@@ -338,6 +338,254 @@ Partial Public Class Frm01Main
             .Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         End With
         FillG1()
+    End Sub
+
+    ' The languages Main1 accepts, in the order CBLanguage lists them.
+    Private ReadOnly Sprachen() As String = {"de", "en", "th", "it", "fr", "es", "pt", "tr", "no", "sv", "sr", "ru"}
+    Private ReadOnly SprachNamen() As String = {"Deutsch", "English", "ไทย", "Italiano", "Français", "Español", "Português", "Türkçe", "Norsk", "Svenska", "Srpski", "Русский"}
+
+    Private Sub Frm01Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Main1()
+        ' A books folder chosen under KeyNetzwerk replaces the default one.
+        If File.Exists(OrtEigDat & "Netzwerk.txt") Then OrtEigBooks = File.ReadAllText(OrtEigDat & "Netzwerk.txt").Trim()
+        ' Nothing of a book shows until one is opened.
+        ClearScreen()
+        If CheckFCP() = False Then
+            ' First start: no readable book yet, so the language is chosen and a book is made.
+            MenuStrip1.Visible = False
+            PictureBox1.Visible = True
+            LblFullPfad.Text = OrtEigBooks
+            CBLanguage.Items.Clear()
+            CBLanguage.Items.AddRange(SprachNamen)
+            GPLanguage.Visible = True
+            CBLanguage.SelectedIndex = Array.IndexOf(Sprachen, idLang)
+            CaptionX(Me)
+            CaptionMenu()
+            ResizeMich()
+        ElseIf AnzBook = 1 Then
+            Mydatabase1 = Mydatabase3
+            OeffneEinBuch()
+        Else
+            FensterNeuAufbauen()
+        End If
+    End Sub
+
+    Private Sub CBLanguage_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBLanguage.SelectedIndexChanged
+        If CBLanguage.SelectedIndex < 0 Then Exit Sub
+        strLang = Sprachen(CBLanguage.SelectedIndex)
+        Main1()
+        CaptionX(Me)
+        CaptionMenu()
+    End Sub
+
+    Private Sub CmdMakeDB_Click(sender As Object, e As EventArgs) Handles CmdMakeDB.Click
+        If TbDBname.Text = "" Then TbDBname.Focus() : Exit Sub
+        SQLdbName = TbDBname.Text & ".Cdb"
+        ph = ""
+        neuesBuch = 1
+        NeueSQLerstellen()
+        If NeuerDateiname = "GoToEndexxxxxxxxxxxxxxxxxxxxxxxxxxxx" Then Exit Sub
+        GroupBox4.Visible = False
+        PictureBox1.Visible = False
+        CheckFCP()
+        Mydatabase1 = Mydatabase4
+        OeffneEinBuch()
+    End Sub
+
+    Private Sub g2_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles g2.CellClick
+        If e.RowIndex < 0 OrElse g2.Rows(e.RowIndex).Cells(1).Value Is Nothing Then Exit Sub
+        ' A book still open is saved and closed first.
+        If G1.Visible Then VorSchliessen()
+        Mydatabase1 = OrtEigBooks & "\" & g2.Rows(e.RowIndex).Cells(1).Value
+        g2.Visible = False
+        OeffneEinBuch()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the book in Mydatabase1: owner data, start password, grid, labels, columns and window
+    ''' size. A wrong or cancelled password leads back to the list of books.
+    ''' </summary>
+    Public Sub OeffneEinBuch()
+        MainDB()
+        Besitzer()
+        AktualDB = Path.GetFileName(Mydatabase1)
+        If pws <> "" Then
+            PWok = False
+            Frm04PWstart.ShowDialog()
+            If PWok = False Then
+                FensterNeuAufbauen()
+                Exit Sub
+            End If
+        End If
+        GPLanguage.Visible = False : GroupBox1.Visible = False : GroupBox2.Visible = False : GroupBox4.Visible = False
+        g2.Visible = False : PictureBox1.Visible = False
+        SetG()
+        If FensterGr <> "2" Then
+            WindowState = FormWindowState.Normal
+            Height = FensterH
+            Width = FensterW
+        End If
+        BackColor = Color.FromArgb(CInt(Fensterfarbe))
+        LblName1und2.Text = Name1 & " " & Name2
+        LblAdresse.Text = Street & ", " & PLZ & " " & Ort
+        LblBestand.Text = GetCaption(idLang, 45) & ":  " & SumRest
+        LblDatum.Text = Format(Today, "D")
+        LblDB.Text = GetCaption(idLang, "db") & " = " & Mydatabase1
+        G1.Visible = True : MenuStrip1.Visible = True : LblBooktitel.Visible = True : LblDatum.Visible = True
+        LblName1und2.Visible = True : LblAdresse.Visible = True : LblBestand.Visible = True : LblDB.Visible = True
+        CmdNew.Visible = True : CmdSuch.Visible = True : CmdAnna.Visible = True : CmdClose.Visible = True
+        CaptionX(Me)
+        CaptionMenu()
+        MenuFlags()
+        Ambach()
+        CheckIst()
+        Titel()
+        ResizeMich()
+        Hilfedatei()
+        hlpCHMlocal.HelpNamespace = MyHelpFile
+    End Sub
+
+    ''' <summary>
+    ''' Hides the open book's view: grid, labels, entry fields and buttons.
+    ''' </summary>
+    Public Sub ClearScreen()
+        G1.Visible = False : LblBooktitel.Text = "" : LblBooktitel.Visible = False
+        LblBestand.Visible = False : LblDB.Visible = False : LblDatum.Visible = False
+        LblName1und2.Visible = False : LblAdresse.Visible = False
+        For Each c As Control In New Control() {TxtLfNr, DT1, TxtBeschreibung, TxtKateg, TxtVat, TxtEingang, TxtAusgang, Lid,
+            Label14, Label15, Label18, Label19, Label20, Label21, Label22, List1, List2, CmdSave, CmdCancel,
+            CmdNew, CmdEdit, CmdDel, CmdPrint, CmdSuch, CmdAnna}
+            c.Visible = False
+        Next
+    End Sub
+
+    Public Sub Titel()
+        LblBooktitel.Text = Booktitel
+        Text = IIf(KBTitel = "", GetCaption(idLang, "38") & "  " & aktVersion, KBTitel) & "  -  " & Booktitel
+    End Sub
+
+    ''' <summary>
+    ''' Texts of the menus and of the controls inside the group boxes, which CaptionX does not reach.
+    ''' </summary>
+    Public Sub CaptionMenu()
+        For Each gb As Control In New Control() {GPLanguage, GroupBox1, GroupBox2, GroupBox3, GroupBox4}
+            CaptionX(gb)
+        Next
+        GPLanguage.Text = GetCaption(idLang, "st01") : LblWelcome.Text = GetCaption(idLang, "st02")
+        LblFGS.Text = GetCaption(idLang, "st03") : ButLangSave.Text = GetCaption(idLang, "j002")
+        GroupBox1.Text = GetCaption(idLang, "st04") & " # 1" : Label3.Text = GetCaption(idLang, "st05")
+        LblCanImport.Text = GetCaption(idLang, "st06") : CmdWeiter1.Text = GetCaption(idLang, "50")
+        CmdImport.Text = GetCaption(idLang, "Import")
+        GroupBox2.Text = GetCaption(idLang, "st04") & " # 2" : GroupBox3.Text = ""
+        Label6.Text = GetCaption(idLang, "st07") : CmdWeiter2.Text = GetCaption(idLang, "st08")
+        GroupBox4.Text = GetCaption(idLang, "st04") & " # 3" : Label33.Text = GetCaption(idLang, "st09")
+        Label32.Text = GetCaption(idLang, "st10") : Label30.Text = GetCaption(idLang, "13")
+        CmdMakeDB.Text = GetCaption(idLang, "st11")
+        keyDatei.Text = GetCaption(idLang, "mn01") : KeyLockData.Text = GetCaption(idLang, "Dblock")
+        KeyExport.Text = GetCaption(idLang, "Export") : KeyImport.Text = GetCaption(idLang, "Import") & " (.Cdb)"
+        KeyImport2.Text = GetCaption(idLang, "Import") & " (.fcp)" : KeyExit.Text = GetCaption(idLang, "mn02")
+        keyZubehoer.Text = GetCaption(idLang, "mn03") : keyLanguage.Text = GetCaption(idLang, "mn04")
+        KeyCurr.Text = GetCaption(idLang, KeyCurr.Tag) : KeyStand.Text = GetCaption(idLang, KeyStand.Tag)
+        KeyEuro.Text = "€  Euro" : KeyDollar.Text = "$  Dollar" : KeyBth.Text = "฿  Baht" : KeyEngland.Text = "£  Pound"
+        KeySwiss.Text = "CHF  Franken" : KeyAussi.Text = "A$  Dollar" : KeyDanmark.Text = "kr  Krone" : KeyRuss.Text = "₽  Rubel"
+        KeyTurkey.Text = GetCaption(idLang, KeyTurkey.Tag) : KeyJapan.Text = "¥  Yen" : KeyChina.Text = "元  Yuan"
+        KeyOhne.Text = GetCaption(idLang, KeyOhne.Tag)
+        KeyFarbe.Text = GetCaption(idLang, "mn05") : KeyFarbbox.Text = GetCaption(idLang, "mn06")
+        KeyOrigFarbe.Text = GetCaption(idLang, "mn07") : KeyBezMWSt.Text = GetCaption(idLang, "mn08")
+        CheckDa.Text = GetCaption(idLang, "mn09") : WarnKeinGeld.Text = GetCaption(idLang, WarnKeinGeld.Tag)
+        CDein.Text = GetCaption(idLang, "mn10") : KGein.Text = CDein.Text
+        CDaus.Text = GetCaption(idLang, "mn11") : KGaus.Text = CDaus.Text
+        OrigSize.Text = GetCaption(idLang, OrigSize.Tag) : Voll.Text = GetCaption(idLang, "mn12")
+        Org.Text = GetCaption(idLang, Org.Tag) : KeyAdresse.Text = GetCaption(idLang, "mn13")
+        KeyBackup.Text = GetCaption(idLang, "mn14") : KeyPasswort.Text = GetCaption(idLang, "mn15")
+        KeyNetzwerk.Text = GetCaption(idLang, "mn16") : KeyCalc.Text = GetCaption(idLang, "mn17")
+        KeyTeamViewerToolStripMenuItem.Text = GetCaption(idLang, "72")
+        Buecher.Text = GetCaption(idLang, "mn18") : KeyNeuesB.Text = GetCaption(idLang, "50")
+        KeyBuchT.Text = GetCaption(idLang, "mn19") : KeyBuchL.Text = GetCaption(idLang, "mn20")
+        KeyHelp.Text = GetCaption(idLang, "08") : Keywww.Text = GetCaption(idLang, "mn21")
+        KeyMail.Text = GetCaption(idLang, "mn22") : KeyRegister.Text = GetCaption(idLang, "mn23")
+        KeyRegSchlEin.Text = GetCaption(idLang, "mn24") : KeyBuchw.Text = GetCaption(idLang, "mn25")
+        Label15.Text = GetCaption(idLang, "l119") : Label14.Text = GetCaption(idLang, 40)
+        Label18.Text = GetCaption(idLang, 41) : Label19.Text = GetCaption(idLang, 54) : Label20.Text = "%"
+        Label21.Text = GetCaption(idLang, "Lagin") : Label22.Text = GetCaption(idLang, 44)
+    End Sub
+
+    ''' <summary>
+    ''' Ticks the language item of idLang; the items of languages Main1 does not keep stand for English.
+    ''' </summary>
+    Public Sub MenuFlags()
+        KeyDeu.Checked = (idLang = "de") : KeyEng.Checked = (idLang = "en") : KeyItal.Checked = (idLang = "it")
+        KeySerb.Checked = (idLang = "sr") : KeyThai.Checked = (idLang = "th") : KeyFrench.Checked = (idLang = "fr")
+        KeySpain.Checked = (idLang = "es") : KeyPort.Checked = (idLang = "pt") : KeyTurk.Checked = (idLang = "tr")
+        KeyNorge.Checked = (idLang = "no") : KeySweden.Checked = (idLang = "sv") : KeyRus.Checked = (idLang = "ru")
+    End Sub
+
+    ''' <summary>
+    ''' Centres the visible group boxes and the book list, and gives the grid's columns their saved
+    ''' shares (SpaM1 to SpaM9, in percent) of its usable width, as VorSchliessen measures them.
+    ''' </summary>
+    Public Sub ResizeMich()
+        a = ClientSize.Width
+        m = ClientSize.Height
+        For Each gb As Control In New Control() {GPLanguage, GroupBox1, GroupBox2, GroupBox4, g2}
+            If gb.Visible Then gb.Location = New Point(CInt((a - gb.Width) / 2), CInt((m - gb.Height) / 2))
+        Next
+        If G1.Visible = False Then Exit Sub
+        With G1
+            If .Controls.Item(1).Visible = True Then
+                Me.f = .Width - 21
+            Else
+                Me.f = .Width
+            End If
+            .Columns(1).Width = Math.Max(5, CInt(Me.f * SpaM1 / 100))
+            .Columns(2).Width = Math.Max(5, CInt(Me.f * SpaM2 / 100))
+            .Columns(3).Width = Math.Max(5, CInt(Me.f * SpaM3 / 100))
+            .Columns(4).Width = Math.Max(5, CInt(Me.f * SpaM4 / 100))
+            .Columns(5).Width = Math.Max(5, CInt(Me.f * SpaM5 / 100))
+            .Columns(6).Width = Math.Max(5, CInt(Me.f * SpaM6 / 100))
+            .Columns(7).Width = Math.Max(5, CInt(Me.f * SpaM7 / 100))
+            .Columns(8).Width = Math.Max(5, CInt(Me.f * SpaM8 / 100))
+            .Columns(9).Width = Math.Max(5, CInt(Me.f * SpaM9 / 100))
+        End With
+    End Sub
+
+    Private Sub Frm01Main_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        If WindowState <> FormWindowState.Minimized Then ResizeMich()
+    End Sub
+
+    ''' <summary>
+    ''' Selects the last booking, shows it, and keeps its number in LastNr.
+    ''' </summary>
+    Public Sub G1GoLast()
+        With G1
+            If .RowCount = 0 Then Exit Sub
+            .CurrentCell = .Rows(.RowCount - 1).Cells(1)
+            .FirstDisplayedScrollingRowIndex = .RowCount - 1
+            LastNr = CStr(.Rows(.RowCount - 1).Cells(2).Value)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Called after an import with Puk 5: the list of books takes the imported book in.
+    ''' </summary>
+    Public Sub Vallalio()
+        FillG2()
+        CheckIst()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the folder chosen under KeyNetzwerk (ph) as the books folder for the next start.
+    ''' </summary>
+    Public Sub UpdateNW()
+        File.WriteAllText(OrtEigDat & "Netzwerk.txt", ph)
+    End Sub
+
+    Private Sub CmdClose_Click(sender As Object, e As EventArgs) Handles CmdClose.Click, KeyExit.Click
+        Close()
+    End Sub
+
+    Private Sub Frm01Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        VorSchliessen()
     End Sub
 
 End Class

@@ -159,7 +159,7 @@ Module ModFunctions
     Public httpBef As String
 #End Region
 #Region "Funktionen/SuB"
-    Sub CaptionX(ByVal Frm As Form)
+    Sub CaptionX(ByVal Frm As Control)
         Dim i As Integer
         For i = 0 To Frm.Controls.Count - 1
             If Frm.Controls(i).Tag <> "" And Frm.Controls(i).Tag <> "x" And Frm.Controls(i).Tag <> "y" And Frm.Controls(i).Tag <> "" And Frm.Controls(i).Tag <> "p" Then

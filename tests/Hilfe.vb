@@ -1,0 +1,110 @@
+' Helpers of the tests: a fresh data folder for each test, the program's default form instances,
+' and a timer that answers the program's modal dialogs.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public MustInherit Class Hilfe
+    Implements IDisposable
+
+    Protected ReadOnly Ordner As String = Path.Combine(Path.GetTempPath(), "kb" & Guid.NewGuid().ToString("N")) & "/"
+
+    Protected Sub New()
+        Directory.CreateDirectory(Ordner & "Common")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Common", "FGSlang.dll"), Ordner & "Common/FGSlang.dll")
+        OrtEigDat = Ordner
+        OrtEigBooks = Ordner & "CashBooks"
+        OrtEigRes = Ordner & "WinRes"
+        strLang = "" : idLang = "en" : Puk = 0 : KBTitel = "" : pws = "" : neuesBuch = 0
+        Main1()
+    End Sub
+
+    Friend ReadOnly Property Forms As Global.Kassenbuch7x.My.MyProject.MyForms
+        Get
+            Return Global.Kassenbuch7x.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend ReadOnly Property Haupt As Frm01Main
+        Get
+            Return Forms.Frm01Main
+        End Get
+    End Property
+
+    ''' <summary>Shows the main window, which runs its Load: the program's start.</summary>
+    Protected Sub Starten()
+        Dim fehler As Exception = Nothing
+        Dim h As Threading.ThreadExceptionEventHandler = Sub(o, e) fehler = If(fehler, e.Exception)
+        AddHandler Application.ThreadException, h
+        Haupt.Show()
+        Application.DoEvents()
+        RemoveHandler Application.ThreadException, h
+        If fehler IsNot Nothing Then Throw New Exception("Start", fehler)
+    End Sub
+
+    ''' <summary>
+    ''' While the returned timer runs, each modal dialog that opens is answered: its text is noted in
+    ''' Gesehen and the given action (a button's click) closes it.
+    ''' </summary>
+    Protected Gesehen As New List(Of String)
+    Protected Function Antworten(dialog As Func(Of Form), antwort As Action(Of Form)) As Timer
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = dialog()
+                               If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal Then
+                                   Gesehen.Add(String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                   antwort(f)
+                               End If
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>Answers FrmXmessage with its right button (OK).</summary>
+    Protected Function MeldungBestaetigen() As Timer
+        Return Antworten(Function() Forms.FrmXmessage, Sub(f) Forms.FrmXmessage.ButRight.PerformClick())
+    End Function
+
+    ''' <summary>Makes a book through the program's own NeueSQLerstellen, as Frm03NewBook does.</summary>
+    Protected Function BuchAnlegen(name As String, titel As String, Optional name1 As String = "Anna") As String
+        Directory.CreateDirectory(OrtEigBooks)
+        wrName1 = name1 : wrName2 = "Muster" : wrStreet = "Weg 1" : wrPLZ = "12345" : wrOrt = "Stadt" : wrEmail = "a@b.c"
+        SQLdbName = name & ".Cdb" : ph = "" : neuesBuch = 2
+        NeueSQLerstellen()
+        Dim datei As String = Mydatabase4
+        wrName1 = Nothing : wrName2 = Nothing : wrStreet = Nothing : wrPLZ = Nothing : wrOrt = Nothing : wrEmail = Nothing
+        Ausfuehren(datei, "UPDATE Besitzer SET Kind = @p0", titel)
+        Return datei
+    End Function
+
+    ''' <summary>Runs one statement on an encrypted book.</summary>
+    Protected Sub Ausfuehren(datei As String, sql As String, ParamArray werte() As Object)
+        Using c As New System.Data.SQLite.SQLiteConnection("Data Source=" & datei)
+            c.SetPassword(DbPw)
+            c.Open()
+            Dim cmd = c.CreateCommand()
+            cmd.CommandText = sql
+            For i As Integer = 0 To werte.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, werte(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Protected Function Lesen(datei As String, sql As String) As Object
+        Using c As New System.Data.SQLite.SQLiteConnection("Data Source=" & datei)
+            c.SetPassword(DbPw)
+            c.Open()
+            Dim cmd = c.CreateCommand()
+            cmd.CommandText = sql
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Forms.Frm01Main IsNot Nothing AndAlso Forms.Frm01Main.Visible Then Forms.Frm01Main.Close()
+        Forms.Frm01Main = Nothing
+        Try
+            Directory.Delete(Ordner, True)
+        Catch ex As Exception
+        End Try
+    End Sub
+End Class
