@@ -532,6 +532,8 @@ Partial Public Class Frm01Main
         Next
         If G1.Visible = False Then Exit Sub
         With G1
+            ' The ID column only serves the code; it takes no share.
+            .Columns(0).Visible = False
             If .Controls.Item(1).Visible = True Then
                 Me.f = .Width - 21
             Else
