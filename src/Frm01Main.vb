@@ -521,12 +521,20 @@ Partial Public Class Frm01Main
     End Sub
 
     ''' <summary>
-    ''' Centres the visible group boxes and the book list, and gives the grid's columns their saved
+    ''' Sizes and centres the book list, centres the visible group boxes, and gives the grid's columns their saved
     ''' shares (SpaM1 to SpaM9, in percent) of its usable width, as VorSchliessen measures them.
     ''' </summary>
     Public Sub ResizeMich()
         a = ClientSize.Width
         m = ClientSize.Height
+        If g2.Visible Then
+            ' The book list takes three fifths of the width and the height of its rows.
+            g2.Width = CInt(a * 0.6)
+            g2.Height = Math.Min(m - 40, g2.ColumnHeadersHeight + g2.RowCount * g2.RowTemplate.Height + 4)
+            g2.Columns(1).Width = CInt(g2.Width * 0.35)
+            g2.Columns(2).Width = CInt(g2.Width * 0.4)
+            g2.Columns(3).Width = g2.Width - g2.Columns(1).Width - g2.Columns(2).Width - 4
+        End If
         For Each gb As Control In New Control() {GPLanguage, GroupBox1, GroupBox2, GroupBox4, g2}
             If gb.Visible Then gb.Location = New Point(CInt((a - gb.Width) / 2), CInt((m - gb.Height) / 2))
         Next
