@@ -294,6 +294,8 @@ Partial Public Class Frm01Main
                 ' For example, 600 by 800 pixels gives "h000600w000800".
                 FensterGr = "h" + hh + "w" + ww
 
+                Festschreiben()
+
                 sqlite_Cmd = SQLconn1.CreateCommand()
                 sqlite_Cmd.CommandText = "Update Besitzer set SpaltenMain='" & spm & "', Fenstergr='" & FensterGr & "'"
                 Try
@@ -511,13 +513,16 @@ Partial Public Class Frm01Main
     End Sub
 
     ''' <summary>
-    ''' Ticks the language item of idLang; the items of languages Main1 does not keep stand for English.
+    ''' Ticks the language item of idLang (the items of languages Main1 does not keep stand for
+    ''' English) and the items of the two warning switches.
     ''' </summary>
     Public Sub MenuFlags()
         KeyDeu.Checked = (idLang = "de") : KeyEng.Checked = (idLang = "en") : KeyItal.Checked = (idLang = "it")
         KeySerb.Checked = (idLang = "sr") : KeyThai.Checked = (idLang = "th") : KeyFrench.Checked = (idLang = "fr")
         KeySpain.Checked = (idLang = "es") : KeyPort.Checked = (idLang = "pt") : KeyTurk.Checked = (idLang = "tr")
         KeyNorge.Checked = (idLang = "no") : KeySweden.Checked = (idLang = "sv") : KeyRus.Checked = (idLang = "ru")
+        CDein.Checked = (DateCheck = 0) : CDaus.Checked = (DateCheck = 1)
+        KGein.Checked = (MoneyCheck = 0) : KGaus.Checked = (MoneyCheck = 1)
     End Sub
 
     ''' <summary>
@@ -596,6 +601,247 @@ Partial Public Class Frm01Main
 
     Private Sub Frm01Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         VorSchliessen()
+    End Sub
+
+    ''' <summary>
+    ''' Shows or hides the entry fields of a booking; the buttons of the grid take their place again.
+    ''' </summary>
+    Private Sub EingabeZeigen(ByVal sichtbar As Boolean)
+        For Each c As Control In New Control() {TxtLfNr, DT1, TxtBeschreibung, TxtKateg, TxtVat, TxtEingang, TxtAusgang,
+            Label14, Label15, Label18, Label19, Label20, Label21, Label22, List1, List2, CmdSave, CmdCancel}
+            c.Visible = sichtbar
+        Next
+        CmdNew.Visible = Not sichtbar
+        ' Edit, delete and print need bookings; FillG1 enables KeyLockData only when there are some.
+        CmdEdit.Visible = Not sichtbar And KeyLockData.Enabled
+        CmdDel.Visible = CmdEdit.Visible
+        CmdPrint.Visible = CmdEdit.Visible
+    End Sub
+
+    Private Sub Meldung(ByVal text As String, ByVal farbe As Color)
+        msg1 = "" : msg2 = text : msg3 = ""
+        msgButRight = GetCaption(idLang, "j002")
+        FrmXmessage.ButRight.Visible = True
+        FrmXmessage.ButLeft.Visible = False
+        FrmXmessage.BackColor = farbe
+        FrmXmessage.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Refills the grid and the balance after a change.
+    ''' </summary>
+    Private Sub GridNeu()
+        SetG()
+        LblBestand.Text = GetCaption(idLang, 45) & ":  " & SumRest
+        ResizeMich()
+    End Sub
+
+    Private Sub CmdNew_Click(sender As Object, e As EventArgs) Handles CmdNew.Click
+        Lid.Text = ""
+        TxtLfNr.Text = CStr(Val(LastNr) + 1)
+        DT1.Value = CDate(LastDay)
+        TxtBeschreibung.Text = "" : TxtKateg.Text = "" : TxtVat.Text = "" : TxtEingang.Text = "" : TxtAusgang.Text = ""
+        EingabeZeigen(True)
+        TxtBeschreibung.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The ID of the selected booking, or 0 when the grid has none. A booking on or before Lockdate
+    ''' is refused with a message, and 0 is returned too.
+    ''' </summary>
+    Private Function OffeneBuchung() As Integer
+        If G1.CurrentRow Is Nothing OrElse G1.CurrentRow.Cells(0).Value Is Nothing Then Return 0
+        If CDate(G1.CurrentRow.Cells(1).Value) <= Lockdate Then
+            Meldung(GetCaption(idLang, "bu05"), Color.Red)
+            Return 0
+        End If
+        Return CInt(G1.CurrentRow.Cells(0).Value)
+    End Function
+
+    Private Sub CmdEdit_Click(sender As Object, e As EventArgs) Handles CmdEdit.Click
+        Dim id As Integer = OffeneBuchung()
+        If id = 0 Then Exit Sub
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "SELECT * FROM cb2 WHERE ID = @id"
+        sqlite_Cmd.Parameters.AddWithValue("@id", id)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlR = sqlite_Cmd.ExecuteReader()
+        sqlR.Read()
+        Lid.Text = CStr(id)
+        TxtLfNr.Text = sqlR("lfdNr").ToString
+        DT1.Value = StringToDate(sqlR("DatumB"))
+        TxtBeschreibung.Text = sqlR("Beschreibung").ToString
+        TxtKateg.Text = sqlR("Categorie").ToString
+        TxtVat.Text = IIf(IsDBNull(sqlR("Tax")) OrElse sqlR("Tax") = 0, "", sqlR("Tax").ToString)
+        TxtEingang.Text = IIf(IsDBNull(sqlR("GeldIN")) OrElse sqlR("GeldIN") = 0, "", Format(sqlR("GeldIN"), "0.00"))
+        TxtAusgang.Text = IIf(IsDBNull(sqlR("GeldOut")) OrElse sqlR("GeldOut") = 0, "", Format(sqlR("GeldOut"), "0.00"))
+        sqlR.Close()
+        SQLconn1.Close()
+        EingabeZeigen(True)
+        TxtBeschreibung.Focus()
+    End Sub
+
+    Private Sub CmdSave_Click(sender As Object, e As EventArgs) Handles CmdSave.Click
+        Dim einnahme As Double = Val(ChangeKomma(TxtEingang.Text))
+        Dim ausgabe As Double = Val(ChangeKomma(TxtAusgang.Text))
+        If Trim(TxtBeschreibung.Text) = "" Then
+            Meldung(GetCaption(idLang, "bu01"), Color.Red) : TxtBeschreibung.Focus() : Exit Sub
+        End If
+        ' Exactly one of the two amounts is given.
+        If (einnahme > 0) = (ausgabe > 0) Then
+            Meldung(GetCaption(idLang, "bu02"), Color.Red) : TxtEingang.Focus() : Exit Sub
+        End If
+        Dim id As Integer = CInt(Val(Lid.Text))
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "SELECT IFNULL(SUM(GeldIN), 0) - IFNULL(SUM(GeldOut), 0) FROM cb2 WHERE ID <> @id"
+        sqlite_Cmd.Parameters.AddWithValue("@id", id)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        Dim kasse As Double = CDbl(sqlite_Cmd.ExecuteScalar())
+        SQLconn1.Close()
+        If MoneyCheck = 0 And ausgabe > kasse Then
+            KeinGeld = True
+            FrmMsgDateMoney.ShowDialog()
+        End If
+        If DateCheck = 0 And id = 0 And DT1.Value.Date < CDate(LastDay) Then
+            ZuSpaet = True
+            FrmMsgDateMoney.ShowDialog()
+        End If
+
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        If id = 0 Then
+            sqlite_Cmd.CommandText = "INSERT INTO cb2 (DatumB, lfdNr, sNUM, sTXT, Beschreibung, Categorie, Tax, GeldIN, GeldOut) VALUES (@datum, @lfdNr, @sNUM, @sTXT, @text, @kat, @tax, @in, @out)"
+        Else
+            sqlite_Cmd.CommandText = "UPDATE cb2 SET DatumB = @datum, lfdNr = @lfdNr, sNUM = @sNUM, sTXT = @sTXT, Beschreibung = @text, Categorie = @kat, Tax = @tax, GeldIN = @in, GeldOut = @out WHERE ID = @id"
+            sqlite_Cmd.Parameters.AddWithValue("@id", id)
+        End If
+        sqlite_Cmd.Parameters.AddWithValue("@datum", GetGlobalDate(DT1.Value))
+        sqlite_Cmd.Parameters.AddWithValue("@lfdNr", TxtLfNr.Text)
+        sqlite_Cmd.Parameters.AddWithValue("@sNUM", CInt(Val(TxtLfNr.Text)))
+        sqlite_Cmd.Parameters.AddWithValue("@sTXT", TxtLfNr.Text)
+        sqlite_Cmd.Parameters.AddWithValue("@text", Trim(TxtBeschreibung.Text))
+        sqlite_Cmd.Parameters.AddWithValue("@kat", Trim(TxtKateg.Text))
+        sqlite_Cmd.Parameters.AddWithValue("@tax", ChangeKomma(TxtVat.Text))
+        sqlite_Cmd.Parameters.AddWithValue("@in", ChangeKomma(TxtEingang.Text))
+        sqlite_Cmd.Parameters.AddWithValue("@out", ChangeKomma(TxtAusgang.Text))
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
+        GridNeu()
+        EingabeZeigen(False)
+    End Sub
+
+    Private Sub CmdCancel_Click(sender As Object, e As EventArgs) Handles CmdCancel.Click
+        EingabeZeigen(False)
+    End Sub
+
+    Private Sub CmdDel_Click(sender As Object, e As EventArgs) Handles CmdDel.Click
+        Dim id As Integer = OffeneBuchung()
+        If id = 0 Then Exit Sub
+        msg1 = G1.CurrentRow.Cells(1).Value & "  " & G1.CurrentRow.Cells(3).Value
+        msg2 = GetCaption(idLang, "bu06") : msg3 = ""
+        msgButLeft = GetCaption(idLang, "b005")
+        msgButRight = GetCaption(idLang, "b004")
+        FrmXmessage.ButRight.Visible = True
+        FrmXmessage.ButLeft.Visible = True
+        MsgOK = False
+        FrmXmessage.BackColor = Color.Red
+        FrmXmessage.ShowDialog()
+        FrmXmessage.ButLeft.Visible = False
+        If MsgOK = False Then Exit Sub
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "DELETE FROM cb2 WHERE ID = @id"
+        sqlite_Cmd.Parameters.AddWithValue("@id", id)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
+        GridNeu()
+        EingabeZeigen(False)
+    End Sub
+
+    Private Sub List1_Click(sender As Object, e As EventArgs) Handles List1.Click
+        If List1.SelectedItem IsNot Nothing Then TxtBeschreibung.Text = List1.SelectedItem.ToString
+    End Sub
+
+    Private Sub List2_Click(sender As Object, e As EventArgs) Handles List2.Click
+        If List2.SelectedItem IsNot Nothing Then TxtKateg.Text = List2.SelectedItem.ToString
+    End Sub
+
+    ''' <summary>
+    ''' Selects the next booking after the selected one (from the top again at the end) whose
+    ''' description or category holds the text asked for.
+    ''' </summary>
+    Private Sub CmdSuch_Click(sender As Object, e As EventArgs) Handles CmdSuch.Click
+        Dim such As String = InputBox(GetCaption(idLang, "F12"), GetCaption(idLang, "b006"))
+        If such = "" Then Exit Sub
+        Dim start As Integer = IIf(G1.CurrentRow Is Nothing, 0, G1.CurrentRow.Index + 1)
+        For n As Integer = 0 To G1.RowCount - 1
+            Dim r As Integer = (start + n) Mod G1.RowCount
+            If InStr(G1.Rows(r).Cells(3).Value & "", such, CompareMethod.Text) > 0 Or InStr(G1.Rows(r).Cells(4).Value & "", such, CompareMethod.Text) > 0 Then
+                G1.CurrentCell = G1.Rows(r).Cells(1)
+                Exit Sub
+            End If
+        Next
+        Meldung(GetCaption(idLang, "bu03") & ": " & such, Color.Blue)
+    End Sub
+
+    Private Sub KeyLockData_Click(sender As Object, e As EventArgs) Handles KeyLockData.Click
+        FrmFestschr.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' On closing the book the bookings are locked as Fest says: 1 always, 0 after asking, 2 never.
+    ''' Locking writes today into cdb1 as an ISO date; FillG1 reads it back as Lockdate.
+    ''' </summary>
+    Private Sub Festschreiben()
+        If Fest = 2 Or KeyLockData.Enabled = False Then Exit Sub
+        If Fest = 0 Then
+            msg1 = GetCaption(idLang, "Dblock") : msg2 = GetCaption(idLang, "bu04") : msg3 = ""
+            msgButLeft = GetCaption(idLang, "b017")
+            msgButRight = GetCaption(idLang, "b004")
+            FrmXmessage.ButRight.Visible = True
+            FrmXmessage.ButLeft.Visible = True
+            MsgOK = False
+            FrmXmessage.BackColor = Color.Blue
+            FrmXmessage.ShowDialog()
+            FrmXmessage.ButLeft.Visible = False
+            If MsgOK = False Then Exit Sub
+        End If
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "UPDATE cb2 SET cdb1 = @datum"
+        sqlite_Cmd.Parameters.AddWithValue("@datum", Format(Today, "yyyy-MM-dd"))
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
+    End Sub
+
+    ' The warning switches of the settings menu; 0 warns, 1 does not, as FrmMsgDateMoney saves it.
+    Private Sub CDein_Click(sender As Object, e As EventArgs) Handles CDein.Click, CDaus.Click
+        DateCheck = IIf(sender Is CDaus, 1, 0)
+        CDein.Checked = (DateCheck = 0) : CDaus.Checked = (DateCheck = 1)
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "Update Besitzer set checkDate = @wert"
+        sqlite_Cmd.Parameters.AddWithValue("@wert", DateCheck)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
+    End Sub
+
+    Private Sub KGein_Click(sender As Object, e As EventArgs) Handles KGein.Click, KGaus.Click
+        MoneyCheck = IIf(sender Is KGaus, 1, 0)
+        KGein.Checked = (MoneyCheck = 0) : KGaus.Checked = (MoneyCheck = 1)
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "Update Besitzer set keinGeld = @wert"
+        sqlite_Cmd.Parameters.AddWithValue("@wert", MoneyCheck)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
     End Sub
 
 End Class

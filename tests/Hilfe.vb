@@ -49,13 +49,17 @@ Public MustInherit Class Hilfe
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim f As Form = dialog()
-                               If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal Then
-                                   Gesehen.Add(String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                               If f IsNot Nothing AndAlso f.Visible Then
+                                   Gesehen.Add(String.Join("|", Alle(f).Select(Function(c) c.Text)))
                                    antwort(f)
                                End If
                            End Sub
         t.Start()
         Return t
+    End Function
+
+    Protected Shared Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
     End Function
 
     ''' <summary>Answers FrmXmessage with its right button (OK).</summary>
@@ -99,9 +103,25 @@ Public MustInherit Class Hilfe
         End Using
     End Function
 
+    '''<summary>Closes the main window; when it asks whether to lock the bookings, the answer is no.</summary>
+    Protected Sub Schliessen()
+        Using t = Antworten(Function() Forms.FrmXmessage, Sub(f) Forms.FrmXmessage.ButRight.PerformClick())
+            Haupt.Close()
+        End Using
+    End Sub
+
+    '''<summary>Clicks a menu item as its opened menu would.</summary>
+    Protected Sub Menue(item As ToolStripItem)
+        GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, {EventArgs.Empty})
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Forms.Frm01Main IsNot Nothing AndAlso Forms.Frm01Main.Visible Then Forms.Frm01Main.Close()
+        If Forms.Frm01Main IsNot Nothing AndAlso Forms.Frm01Main.Visible Then Schliessen()
         Forms.Frm01Main = Nothing
+        ' A dialog a failed test left open must not reach the next test.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Visible).ToList()
+            f.Dispose()
+        Next
         Try
             Directory.Delete(Ordner, True)
         Catch ex As Exception

@@ -113,7 +113,7 @@ Public Class StartTests
 
         Haupt.Size = New Size(900, 500)
         Haupt.G1.Columns(3).Width = 300
-        Haupt.Close()
+        Schliessen()
         Dim gespeichert As String = CStr(Lesen(a, "SELECT SpaltenMain FROM Besitzer"))
         Assert.Equal("h000500w000900", CStr(Lesen(a, "SELECT Fenstergr FROM Besitzer")))
         Assert.NotEqual("sp008006026014004009011011011", gespeichert)
