@@ -322,6 +322,8 @@ Partial Public Class Frm01Main
         Street = TbStreet.Text : KbStr = TbStreet.Text
         PLZ = TbPLZ.Text : KBplz = TbPLZ.Text
         Ort = TbORT.Text : KbOrt = TbORT.Text
+        ' Outside the making of a new book (KeyAdresse) the open book's owner data are saved.
+        If neuesBuch <> 1 Then AdresseSpeichern() : Exit Sub
         GroupBox2.Visible = False    'Eingabe Name
         GroupBox4.Visible = True     'Eingabe Buchname
         TbDBname.Focus()

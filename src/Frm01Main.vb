@@ -844,4 +844,115 @@ Partial Public Class Frm01Main
         SQLconn1.Close()
     End Sub
 
+    ''' <summary>
+    ''' The language items: Main1 keeps twelve languages and makes the others English. The choice is
+    ''' saved in the open book and the captions are reloaded.
+    ''' </summary>
+    Private Sub KeyDeu_Click(sender As Object, e As EventArgs) Handles KeyDeu.Click, KeyEng.Click, KeyItal.Click, KeySerb.Click,
+        KeyThai.Click, KeyFrench.Click, KeySpain.Click, KeyPort.Click, KeyTurk.Click, KeyNorge.Click, KeySweden.Click,
+        KeyRus.Click, KeyNether.Click, KeyArabic.Click, KeyLanguChina.Click, KeyKorea.Click, KeyLanguJapan.Click
+        Dim codes() As String = {"de", "en", "it", "sr", "th", "fr", "es", "pt", "tr", "no", "sv", "ru", "nl", "ar", "zh", "ko", "ja"}
+        Dim waehrung As String = Curr
+        strLang = codes(keyLanguage.DropDownItems.IndexOf(sender))
+        Main1()
+        ' Main1 takes the system's currency; the book keeps its own.
+        Curr = waehrung
+        BesitzerSpeichern("idlang", idLang)
+        CaptionX(Me)
+        CaptionMenu()
+        MenuFlags()
+        Hilfedatei()
+        hlpCHMlocal.HelpNamespace = MyHelpFile
+        If G1.Visible Then GridNeu() : Titel()
+    End Sub
+
+    ''' <summary>
+    ''' Writes one owner setting of the open book.
+    ''' </summary>
+    Private Sub BesitzerSpeichern(ByVal spalte As String, ByVal wert As Object)
+        If G1.Visible = False Then Exit Sub
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "Update Besitzer set " & spalte & " = @wert"
+        sqlite_Cmd.Parameters.AddWithValue("@wert", wert)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The currency items: each caption starts with its symbol; KeyStand takes the system's and
+    ''' KeyOhne asks for an own one in Frm05NewCurr.
+    ''' </summary>
+    Private Sub KeyEuro_Click(sender As Object, e As EventArgs) Handles KeyEuro.Click, KeyDollar.Click, KeyBth.Click, KeyEngland.Click,
+        KeySwiss.Click, KeyAussi.Click, KeyDanmark.Click, KeyRuss.Click, KeyTurkey.Click, KeyJapan.Click, KeyChina.Click, KeyStand.Click, KeyOhne.Click
+        If sender Is KeyStand Then
+            Curr = Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencySymbol
+        ElseIf sender Is KeyOhne Then
+            Frm05NewCurr.ShowDialog()
+        Else
+            Curr = CType(sender, ToolStripMenuItem).Text.Split(" "c)(0)
+        End If
+        BesitzerSpeichern("Waehrung", Curr)
+        GridNeu()
+    End Sub
+
+    Private Sub KeyFarbbox_Click(sender As Object, e As EventArgs) Handles KeyFarbbox.Click, KeyOrigFarbe.Click
+        If sender Is KeyOrigFarbe Then
+            Fensterfarbe = "-3486792"
+        ElseIf ColorDialog1.ShowDialog() = DialogResult.OK Then
+            Fensterfarbe = CStr(ColorDialog1.Color.ToArgb())
+        Else
+            Exit Sub
+        End If
+        BesitzerSpeichern("Bes1", Fensterfarbe)
+        BackColor = Color.FromArgb(CInt(Fensterfarbe))
+    End Sub
+
+    Private Sub KeyBezMWSt_Click(sender As Object, e As EventArgs) Handles KeyBezMWSt.Click
+        Frm02VATaendern.ShowDialog()
+        GridNeu()
+    End Sub
+
+    Private Sub Voll_Click(sender As Object, e As EventArgs) Handles Voll.Click, Org.Click
+        If sender Is Voll Then
+            WindowState = FormWindowState.Maximized
+        Else
+            WindowState = FormWindowState.Normal
+            Size = New Size(1024, 575)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the open book's owner data in GroupBox2; CmdWeiter2 then saves them (AdresseSpeichern).
+    ''' </summary>
+    Private Sub KeyAdresse_Click(sender As Object, e As EventArgs) Handles KeyAdresse.Click
+        neuesBuch = 0
+        TbName1.Text = Name1 : TbName2.Text = Name2 : TbMail.Text = Email
+        TbStreet.Text = Street : TbPLZ.Text = PLZ : TbORT.Text = Ort
+        CaptionMenu()
+        GroupBox2.Visible = True
+        GroupBox2.BringToFront()
+        ResizeMich()
+        TbName1.Focus()
+    End Sub
+
+    Private Sub AdresseSpeichern()
+        sqlite_Cmd = SQLconn1.CreateCommand()
+        sqlite_Cmd.CommandText = "Update Besitzer set Name1 = @n1, Name2 = @n2, email = @mail, street = @str, plz = @plz, ort = @ort"
+        sqlite_Cmd.Parameters.AddWithValue("@n1", Name1)
+        sqlite_Cmd.Parameters.AddWithValue("@n2", Name2)
+        sqlite_Cmd.Parameters.AddWithValue("@mail", Email)
+        sqlite_Cmd.Parameters.AddWithValue("@str", Street)
+        sqlite_Cmd.Parameters.AddWithValue("@plz", PLZ)
+        sqlite_Cmd.Parameters.AddWithValue("@ort", Ort)
+        SQLconn1.SetPassword(DbPw)
+        SQLconn1.Open()
+        sqlite_Cmd.ExecuteNonQuery()
+        SQLconn1.Close()
+        GroupBox2.Visible = False
+        LblName1und2.Text = Name1 & " " & Name2
+        LblAdresse.Text = Street & ", " & PLZ & " " & Ort
+    End Sub
+
 End Class

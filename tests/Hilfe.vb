@@ -51,7 +51,10 @@ Public MustInherit Class Hilfe
                                Dim f As Form = dialog()
                                If f IsNot Nothing AndAlso f.Visible Then
                                    Gesehen.Add(String.Join("|", Alle(f).Select(Function(c) c.Text)))
+                                   ' No second answer while this one runs its own dialogs.
+                                   t.Stop()
                                    antwort(f)
+                                   t.Start()
                                End If
                            End Sub
         t.Start()
