@@ -215,6 +215,15 @@ Partial Public Class Frm01Main
             Mydatabase4 = OrtEigBooks & "\" & SQLdbName
         Else                         ' this is an Access MS-Database
             Call NeueSQLerstellen()
+            ' A cancel in Frm02NeuerImportName stops the import; Mydatabase4 then names the book
+            ' that is already there.
+            If NeuerDateiname = "GoToEndexxxxxxxxxxxxxxxxxxxxxxxxxxxx" Then ph = "" : Exit Sub
+            ' The older book's own password is asked before it opens; a cancel drops the new file.
+            If pwsImport <> "" Then
+                PWok = False
+                Frm04PWimport.ShowDialog()
+                If PWok = False Then Kill(Mydatabase4) : ph = "" : Exit Sub
+            End If
         End If
     End Sub
     Public Sub FensterNeuAufbauen()

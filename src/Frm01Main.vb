@@ -411,14 +411,15 @@ Partial Public Class Frm01Main
         MainDB()
         Besitzer()
         AktualDB = Path.GetFileName(Mydatabase1)
-        If pws <> "" Then
-            PWok = False
+        ' A password proven just before (an imported book's, Frm04PWimport) is not asked again.
+        If pws <> "" And PWok = False Then
             Frm04PWstart.ShowDialog()
             If PWok = False Then
                 FensterNeuAufbauen()
                 Exit Sub
             End If
         End If
+        PWok = False
         GPLanguage.Visible = False : GroupBox1.Visible = False : GroupBox2.Visible = False : GroupBox4.Visible = False
         g2.Visible = False : PictureBox1.Visible = False
         SetG()
