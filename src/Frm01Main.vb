@@ -789,6 +789,10 @@ Partial Public Class Frm01Main
         Meldung(GetCaption(idLang, "bu03") & ": " & such, Color.Blue)
     End Sub
 
+    Private Sub KeyExport_Click(sender As Object, e As EventArgs) Handles KeyExport.Click
+        Frm05Export.ShowDialog()
+    End Sub
+
     Private Sub KeyLockData_Click(sender As Object, e As EventArgs) Handles KeyLockData.Click
         FrmFestschr.ShowDialog()
     End Sub
