@@ -789,6 +789,14 @@ Partial Public Class Frm01Main
         Meldung(GetCaption(idLang, "bu03") & ": " & such, Color.Blue)
     End Sub
 
+    Private Sub CmdAnna_Click(sender As Object, e As EventArgs) Handles CmdAnna.Click
+        Frm06Auswertung.ShowDialog()
+    End Sub
+
+    Private Sub CmdPrint_Click(sender As Object, e As EventArgs) Handles CmdPrint.Click
+        Frm00aPrintauswahl.ShowDialog()
+    End Sub
+
     Private Sub KeyExport_Click(sender As Object, e As EventArgs) Handles KeyExport.Click
         Frm05Export.ShowDialog()
     End Sub
