@@ -124,6 +124,7 @@ Partial Class Frm00aPrintauswahl
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AcceptButton = Me.ButPrint
         Me.ClientSize = New System.Drawing.Size(340, 250)
         Me.Controls.Add(Me.LblVon)
         Me.Controls.Add(Me.DTPstart)

@@ -130,6 +130,7 @@ Namespace Global.Microsoft.Reporting.WinForms
 
         Public Sub RefreshReport()
             Anzeige.Text = LocalReport.Darstellen()
+            Anzeige.Select(0, 0)
         End Sub
 
         Public Sub SetDisplayMode(modus As DisplayMode)
