@@ -629,6 +629,22 @@ Partial Public Class Frm01Main
     End Sub
 
     ''' <summary>
+    ''' Asks through FrmXmessage: True when its left button (ja) is chosen, False on cancel.
+    ''' </summary>
+    Private Function Frage(ByVal titel As String, ByVal text As String, ByVal ja As String, ByVal farbe As Color) As Boolean
+        msg1 = titel : msg2 = text : msg3 = ""
+        msgButLeft = ja
+        msgButRight = GetCaption(idLang, "b004")
+        FrmXmessage.ButRight.Visible = True
+        FrmXmessage.ButLeft.Visible = True
+        MsgOK = False
+        FrmXmessage.BackColor = farbe
+        FrmXmessage.ShowDialog()
+        FrmXmessage.ButLeft.Visible = False
+        Return MsgOK
+    End Function
+
+    ''' <summary>
     ''' Refills the grid and the balance after a change.
     ''' </summary>
     Private Sub GridNeu()
@@ -741,17 +757,7 @@ Partial Public Class Frm01Main
     Private Sub CmdDel_Click(sender As Object, e As EventArgs) Handles CmdDel.Click
         Dim id As Integer = OffeneBuchung()
         If id = 0 Then Exit Sub
-        msg1 = G1.CurrentRow.Cells(1).Value & "  " & G1.CurrentRow.Cells(3).Value
-        msg2 = GetCaption(idLang, "bu06") : msg3 = ""
-        msgButLeft = GetCaption(idLang, "b005")
-        msgButRight = GetCaption(idLang, "b004")
-        FrmXmessage.ButRight.Visible = True
-        FrmXmessage.ButLeft.Visible = True
-        MsgOK = False
-        FrmXmessage.BackColor = Color.Red
-        FrmXmessage.ShowDialog()
-        FrmXmessage.ButLeft.Visible = False
-        If MsgOK = False Then Exit Sub
+        If Not Frage(G1.CurrentRow.Cells(1).Value & "  " & G1.CurrentRow.Cells(3).Value, GetCaption(idLang, "bu06"), GetCaption(idLang, "b005"), Color.Red) Then Exit Sub
         sqlite_Cmd = SQLconn1.CreateCommand()
         sqlite_Cmd.CommandText = "DELETE FROM cb2 WHERE ID = @id"
         sqlite_Cmd.Parameters.AddWithValue("@id", id)
@@ -812,16 +818,7 @@ Partial Public Class Frm01Main
     Private Sub Festschreiben()
         If Fest = 2 Or KeyLockData.Enabled = False Then Exit Sub
         If Fest = 0 Then
-            msg1 = GetCaption(idLang, "Dblock") : msg2 = GetCaption(idLang, "bu04") : msg3 = ""
-            msgButLeft = GetCaption(idLang, "b017")
-            msgButRight = GetCaption(idLang, "b004")
-            FrmXmessage.ButRight.Visible = True
-            FrmXmessage.ButLeft.Visible = True
-            MsgOK = False
-            FrmXmessage.BackColor = Color.Blue
-            FrmXmessage.ShowDialog()
-            FrmXmessage.ButLeft.Visible = False
-            If MsgOK = False Then Exit Sub
+            If Not Frage(GetCaption(idLang, "Dblock"), GetCaption(idLang, "bu04"), GetCaption(idLang, "b017"), Color.Blue) Then Exit Sub
         End If
         sqlite_Cmd = SQLconn1.CreateCommand()
         sqlite_Cmd.CommandText = "UPDATE cb2 SET cdb1 = @datum"
@@ -835,26 +832,14 @@ Partial Public Class Frm01Main
     ' The warning switches of the settings menu; 0 warns, 1 does not, as FrmMsgDateMoney saves it.
     Private Sub CDein_Click(sender As Object, e As EventArgs) Handles CDein.Click, CDaus.Click
         DateCheck = IIf(sender Is CDaus, 1, 0)
-        CDein.Checked = (DateCheck = 0) : CDaus.Checked = (DateCheck = 1)
-        sqlite_Cmd = SQLconn1.CreateCommand()
-        sqlite_Cmd.CommandText = "Update Besitzer set checkDate = @wert"
-        sqlite_Cmd.Parameters.AddWithValue("@wert", DateCheck)
-        SQLconn1.SetPassword(DbPw)
-        SQLconn1.Open()
-        sqlite_Cmd.ExecuteNonQuery()
-        SQLconn1.Close()
+        BesitzerSpeichern("checkDate", DateCheck)
+        MenuFlags()
     End Sub
 
     Private Sub KGein_Click(sender As Object, e As EventArgs) Handles KGein.Click, KGaus.Click
         MoneyCheck = IIf(sender Is KGaus, 1, 0)
-        KGein.Checked = (MoneyCheck = 0) : KGaus.Checked = (MoneyCheck = 1)
-        sqlite_Cmd = SQLconn1.CreateCommand()
-        sqlite_Cmd.CommandText = "Update Besitzer set keinGeld = @wert"
-        sqlite_Cmd.Parameters.AddWithValue("@wert", MoneyCheck)
-        SQLconn1.SetPassword(DbPw)
-        SQLconn1.Open()
-        sqlite_Cmd.ExecuteNonQuery()
-        SQLconn1.Close()
+        BesitzerSpeichern("keinGeld", MoneyCheck)
+        MenuFlags()
     End Sub
 
     ''' <summary>
