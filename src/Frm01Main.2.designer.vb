@@ -943,7 +943,7 @@ Partial Class Frm01Main
         Me.ReSize2.Tag = Nothing
         'GroupBox4
         Me.GroupBox4.BackColor = System.Drawing.Color.Orange
-                Me.GroupBox4.Controls.Add(Me.TbTitel)
+        Me.GroupBox4.Controls.Add(Me.TbTitel)
         Me.GroupBox4.Controls.Add(Me.Label12)
         Me.GroupBox4.Controls.Add(Me.TbDBname)
         Me.GroupBox4.Controls.Add(Me.Label30)
