@@ -317,7 +317,7 @@ Partial Class Frm01Main
         Me.MenuStrip1.BackColor = System.Drawing.Color.Transparent
         Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MenuStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.keyDatei, Me.keyZubehoer, Me.Buecher, Me.Extras})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
@@ -837,7 +837,7 @@ Partial Class Frm01Main
         Me.MenuStrip2.BackColor = System.Drawing.Color.Transparent
         Me.MenuStrip2.Dock = System.Windows.Forms.DockStyle.None
         Me.MenuStrip2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip2.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MenuStrip2.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.hlpCHMlocal.SetHelpString(Me.MenuStrip2, "")
         Me.MenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.KeyBuchw})
         Me.MenuStrip2.Location = New System.Drawing.Point(796, 0)

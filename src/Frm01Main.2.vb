@@ -373,6 +373,10 @@ Partial Public Class Frm01Main
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbTitel.Focus()
     End Sub
+    ' KeyDown comes before the key reaches the text: KeyUp checks the character just typed.
+    Private Sub TbDBname_KeyUp(sender As Object, e As KeyEventArgs) Handles TbDBname.KeyUp
+        If e.KeyCode <> Keys.Enter Then TbDBname_KeyDown(sender, e)
+    End Sub
     Private Sub TbTitel_KeyDown(sender As Object, e As KeyEventArgs) Handles TbTitel.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : CmdMakeDB.Focus()

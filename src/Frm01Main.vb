@@ -70,6 +70,8 @@ Partial Public Class Frm01Main
 
     Private Sub KeyNetzwerk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyNetzwerk.Click
         SearchTitel = GetCaption(idLang, "root") & " :" & vbNewLine & OrtEigDat & "CashBooks"
+        ' SearchFolder leaves ph as it was on a cancel, so it is cleared first.
+        ph = ""
         SearchFolder()
         If ph <> "" Then
             UpdateNW()
@@ -565,7 +567,8 @@ Partial Public Class Frm01Main
         End With
     End Sub
 
-    Private Sub Frm01Main_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    ' SizeChanged follows Resize, on which ReSize2 scales the grid.
+    Private Sub Frm01Main_Resize(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If WindowState <> FormWindowState.Minimized Then ResizeMich()
     End Sub
 

@@ -7,9 +7,8 @@ Public Class Frm03NewBook
         TBnewBookName.Text = ""
     End Sub
 
-    Private Sub TBnewBookName_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBnewBookName.KeyDown
-        ' KeyDown runs before the pressed key reaches Text, so only characters already entered are
-        ' checked, not the one being typed.
+    Private Sub TBnewBookName_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBnewBookName.KeyDown, TBnewBookName.KeyUp
+        ' KeyDown runs before the pressed key reaches Text; KeyUp checks the character just typed.
         If InStr(1, TBnewBookName.Text, ".", CompareMethod.Text) <> 0 Or
             InStr(1, TBnewBookName.Text, "<", CompareMethod.Text) <> 0 Or
             InStr(1, TBnewBookName.Text, ">", CompareMethod.Text) <> 0 Or

@@ -10,6 +10,8 @@ Public Class Frm04PWchange
     End Sub
 
     Private Sub TBoldPW_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBoldPW.LostFocus
+        ' The message of Enter's check takes the focus; it is already shown.
+        If FrmXmessage.Visible Then Exit Sub
         If TBoldPW.Text <> "" Then
             If TBoldPW.Text <> pws Then
                 OldPWwrong()

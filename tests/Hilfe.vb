@@ -113,6 +113,11 @@ Public MustInherit Class Hilfe
         End Using
     End Sub
 
+    '''<summary>Raises a control's KeyUp (or KeyDown), as releasing (or pressing) the key does.</summary>
+    Protected Sub Taste(c As Control, taste As Keys, Optional ereignis As String = "OnKeyUp")
+        GetType(Control).GetMethod(ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(taste)})
+    End Sub
+
     '''<summary>Clicks a menu item as its opened menu would.</summary>
     Protected Sub Menue(item As ToolStripItem)
         GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, {EventArgs.Empty})

@@ -30,6 +30,11 @@ Public Class MenueTests
         Assert.Equal("Vereinskasse", Haupt.LblBooktitel.Text)
 
         Using t = Antworten(Function() Forms.Frm03NewBook, Sub(f)
+                                                             Forms.Frm03NewBook.TBnewBookName.Text = "Zweit/"
+                                                             Using m = MeldungBestaetigen()
+                                                                 Taste(Forms.Frm03NewBook.TBnewBookName, Keys.Divide)
+                                                             End Using
+                                                             Assert.Equal("", Forms.Frm03NewBook.TBnewBookName.Text)
                                                              Forms.Frm03NewBook.TBnewBookName.Text = "Zweit"
                                                              Forms.Frm03NewBook.ButOK.PerformClick()
                                                          End Sub)
@@ -38,6 +43,7 @@ Public Class MenueTests
                 Menue(Haupt.KeyNeuesB)
             End Using
         End Using
+        Assert.Contains(Gesehen, Function(g) g.Contains("These characters are not allowed:"))
         Assert.True(File.Exists(OrtEigBooks & "/Zweit.Cdb"))
         Assert.True(Haupt.g2.Visible)
         Assert.Equal({"Kasse.Cdb", "Zweit.Cdb"}, Enumerable.Range(0, Haupt.g2.RowCount).Select(Function(i) CStr(Haupt.g2.Rows(i).Cells(1).Value)).OrderBy(Function(n) n).ToArray())
@@ -168,6 +174,11 @@ Public Class MenueTests
                                                               ' Leaving the old password's box checks it, as does saving;
                                                               ' each button takes the focus before its click, as a mouse gives it.
                                                               Using m = MeldungBestaetigen()
+                                                                  ' Enter checks the old password; its message takes the focus.
+                                                                  Forms.Frm04PWchange.TBoldPW.Focus()
+                                                                  Forms.Frm04PWchange.TBoldPW.Text = "x"
+                                                                  Taste(Forms.Frm04PWchange.TBoldPW, Keys.Enter, "OnKeyDown")
+                                                                  Assert.True(Forms.Frm04PWchange.Visible)
                                                                   Forms.Frm04PWchange.TBoldPW.Text = "falsch"
                                                                   Forms.Frm04PWchange.TBnewPW.Text = "neu"
                                                                   Forms.Frm04PWchange.TBikPW.Text = "neu"
@@ -207,8 +218,16 @@ Public Class MenueTests
         OrtEigBooks = netz
         BuchAnlegen("Fern", "Fernkasse")
         OrtEigBooks = Ordner & "CashBooks"
+        Puk = 5
         Starten()
         Assert.Equal("Kasse", Haupt.LblBooktitel.Text)
+        ' A folder chosen before, e.g. for a backup, is no choice when the dialog is cancelled.
+        ph = Ordner
+        Using t = Knopf("Cancel")
+            Menue(Haupt.KeyNetzwerk)
+        End Using
+        Assert.False(File.Exists(OrtEigDat & "Netzwerk.txt"))
+        Assert.True(Haupt.Visible)
         ph = netz
         Haupt.UpdateNW()
         Schliessen()

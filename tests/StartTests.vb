@@ -37,10 +37,10 @@ Public Class StartTests
     <Fact>
     Public Sub VerboteneZeichenImBuchnamenWerdenAbgewiesen()
         Starten()
-        Haupt.TbDBname.Text = "Kas:se"
+        ' The forbidden character is the last one typed: its key is released.
+        Haupt.TbDBname.Text = "Kasse/"
         Using t = MeldungBestaetigen()
-            Dim tasten = GetType(Frm01Main).GetMethod("TbDBname_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            tasten.Invoke(Haupt, {Haupt.TbDBname, New KeyEventArgs(Keys.E)})
+            Taste(Haupt.TbDBname, Keys.Divide)
         End Using
         Assert.Equal("", Haupt.TbDBname.Text)
         Assert.Contains("These characters are not allowed:", Gesehen.Single())
@@ -53,6 +53,8 @@ Public Class StartTests
         BuchAnlegen("Beta", "Zweites Buch")
         ' A file that is no book is moved to Probs by the start.
         File.WriteAllText(OrtEigBooks & "/Kaputt.Cdb", "kein Buch")
+        ' The list of books in the menu is a feature of the licensed versions.
+        Puk = 5
         Starten()
         Assert.True(Haupt.g2.Visible)
         Assert.Equal(2, Haupt.g2.RowCount)
@@ -68,6 +70,22 @@ Public Class StartTests
         Assert.True(Haupt.G1.Visible)
         Assert.False(Haupt.g2.Visible)
         Assert.Equal("Zweites Buch", Haupt.LblBooktitel.Text)
+
+        ' Each menu item is placed, so the "?" menu and the list of books can be clicked.
+        Assert.Equal(ToolStripItemPlacement.Main, Haupt.Extras.Placement)
+        Assert.Equal(ToolStripItemPlacement.Main, Haupt.KeyBuchw.Placement)
+        Menue(Haupt.KeyBuchw)
+        Assert.True(Haupt.g2.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub FenstergroesseAendernBehaeltDieSpaltenanteile()
+        Dim a As String = BuchAnlegen("Laden", "Ladenkasse")
+        Starten()
+        Haupt.Size = New Size(1200, 700)
+        Assert.InRange(Haupt.G1.Columns(3).Width, CInt((Haupt.G1.Width - 21) * SpaM3 / 100) - 1, CInt(Haupt.G1.Width * SpaM3 / 100) + 1)
+        Schliessen()
+        Assert.Equal("sp008006026014004009011011011", CStr(Lesen(a, "SELECT SpaltenMain FROM Besitzer")))
     End Sub
 
     <Fact>
