@@ -65,8 +65,9 @@ Public Class Frm00aPrintauswahl
                 ReportT2.Columns.Add(spalte, GetType(Double))
             Next
         End If
-        ReportT.Rows.Clear()
-        ReportT2.Rows.Clear()
+        ' The print forms fill the subreports' tables ReportA and ReportE on top of what is there, so
+        ' every table of the reports starts empty.
+        DSReport.Clear()
         Dim saldo As Double = A_Bestand
         For Each b As DataRow In buchungen.Rows
             Dim steuer As Double = IIf(IsDBNull(b("Tax")), 0, b("Tax"))

@@ -724,7 +724,8 @@ Partial Public Class Frm01Main
             KeinGeld = True
             FrmMsgDateMoney.ShowDialog()
         End If
-        If DateCheck = 0 And id = 0 And DT1.Value.Date < CDate(LastDay) Then
+        ' Only a book with bookings has a last booking to come before; FillG1 enables KeyLockData then.
+        If DateCheck = 0 And id = 0 And KeyLockData.Enabled And DT1.Value.Date < CDate(LastDay) Then
             ZuSpaet = True
             FrmMsgDateMoney.ShowDialog()
         End If

@@ -294,6 +294,12 @@ Public Class Frm06Auswertung
         End If
     End Sub
 
+    ' Mono raises only MouseClick for a click on a row header; it is handed on to the handler above.
+    Private Sub DGV1_MouseClick(sender As Object, e As MouseEventArgs) Handles DGV1.MouseClick
+        Dim ziel As DataGridView.HitTestInfo = DGV1.HitTest(e.X, e.Y)
+        If ziel.Type = DataGridViewHitTestType.RowHeader Then DGV1_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, ziel.RowIndex, e.X, e.Y, e))
+    End Sub
+
     ''' <summary>
     ''' Totals only the chosen group, so percentages in the detail view are shares of that group,
     ''' not of the whole period.

@@ -3,6 +3,8 @@ Public Class FrmMsgDateMoney
     Private Sub FrmMsgDateMoney_Load(sender As Object, e As EventArgs) Handles Me.Load
         Text = GetCaption(idLang, "38")
         Button1.Text = GetCaption(idLang, "b017")
+        ' The form is shown again for each warning; each one opens unticked.
+        CheckBox1.Checked = False
         ' KeinGeld is tested first, so with both flags set only the missing-funds message shows.
         If KeinGeld Then
             Label1.Text = GetCaption(idLang, "MS28")

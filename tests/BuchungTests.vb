@@ -73,9 +73,12 @@ Public Class BuchungTests
         Haupt.CmdNew.PerformClick()
         Haupt.DT1.Value = New Date(2026, 3, 1)
         Haupt.TxtBeschreibung.Text = "Miete" : Haupt.TxtAusgang.Text = "500"
+        ' Only the first warning's box is ticked; each warning opens unticked.
+        Dim angehakt As New List(Of Boolean)
         Using t = Antworten(Function() Forms.FrmMsgDateMoney,
                             Sub(f)
-                                Forms.FrmMsgDateMoney.CheckBox1.Checked = True
+                                angehakt.Add(Forms.FrmMsgDateMoney.CheckBox1.Checked)
+                                Forms.FrmMsgDateMoney.CheckBox1.Checked = (Gesehen.Count = 1)
                                 Forms.FrmMsgDateMoney.Button1.PerformClick()
                             End Sub)
             Haupt.CmdSave.PerformClick()
@@ -83,14 +86,29 @@ Public Class BuchungTests
         Assert.Equal(2, Gesehen.Count)
         Assert.Contains("The expense is larger than the cash.", Gesehen(0))
         Assert.Contains("The date lies before the last booking.", Gesehen(1))
+        Assert.Equal({False, False}, angehakt.ToArray())
         Assert.Equal(1L, Lesen(a, "SELECT keinGeld FROM Besitzer"))
-        Assert.Equal(1L, Lesen(a, "SELECT checkDate FROM Besitzer"))
-        Assert.True(Haupt.CDaus.Checked)
+        Assert.Equal(0L, Lesen(a, "SELECT checkDate FROM Besitzer"))
+        Assert.True(Haupt.KGaus.Checked)
         Assert.Equal(500.0, Lesen(a, "SELECT GeldOut FROM cb2 WHERE Beschreibung = 'Miete'"))
 
-        ' The menu turns the date warning on again and saves it.
-        Menue(Haupt.CDein)
-        Assert.Equal(0L, Lesen(a, "SELECT checkDate FROM Besitzer"))
+        ' The menu turns the money warning on again and saves it.
+        Menue(Haupt.KGein)
+        Assert.Equal(0L, Lesen(a, "SELECT keinGeld FROM Besitzer"))
+    End Sub
+
+    <Fact>
+    Public Sub ErsteBuchungEinesLeerenBuchesWarntNichtVorDemDatum()
+        Dim a As String = BuchAnlegen("Kasse", "Kasse")
+        Starten()
+        Haupt.CmdNew.PerformClick()
+        Haupt.DT1.Value = Today.AddDays(-10)
+        Haupt.TxtBeschreibung.Text = "Einlage" : Haupt.TxtEingang.Text = "100"
+        Using t = Antworten(Function() Forms.FrmMsgDateMoney, Sub(f) Forms.FrmMsgDateMoney.Button1.PerformClick())
+            Haupt.CmdSave.PerformClick()
+        End Using
+        Assert.Empty(Gesehen)
+        Assert.Equal(1L, Lesen(a, "SELECT COUNT(*) FROM cb2"))
     End Sub
 
     <Fact>

@@ -30,7 +30,9 @@ Public Class DruckTests
                                 For Each r As DataGridViewRow In g.Rows
                                     zeilen.Add(String.Join("|", {0, 2, 3, 5, 6}.Select(Function(c) CStr(r.Cells(c).Value))))
                                 Next
-                                GetType(Frm06Auswertung).GetMethod("DGV1_RowHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.Frm06Auswertung, {g, New DataGridViewCellMouseEventArgs(-1, 1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                                ' A click on the second row's header, which Mono raises as MouseClick only.
+                                Dim kopf As Rectangle = g.GetRowDisplayRectangle(1, False)
+                                GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New MouseEventArgs(MouseButtons.Left, 1, kopf.X + 3, kopf.Y + 3, 0)})
                                 einzeln.AddRange(Enumerable.Range(0, g.RowCount).Select(Function(i) String.Join("|", g.Rows(i).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))))
                                 Using h = Antworten(Function() Forms.Frm06AuswH, Sub(r)
                                                                                    druck = Bericht(Forms.Frm06AuswH.ReportViewer1)
@@ -109,6 +111,8 @@ Public Class DruckTests
         Assert.DoesNotContain("Miete", text)
         Assert.Contains("[Rep0xSubA]" & vbLf & "7 | 10.7", text.Replace(",", "."))
         Assert.Contains("[Rep0xSubE]" & vbLf & "19 | 357", text.Replace(",", "."))
+        ' A second print shows its own rows only, not those of the first again.
+        Assert.Equal(text, Drucken(True))
     End Sub
 
     <Fact>

@@ -68,7 +68,8 @@ Public Class ExportTests
         End Using
         Using zwei As New ClosedXML.Excel.XLWorkbook(Datei("(2Sp).xlsx"))
             Dim b = zwei.Worksheet(1)
-            Assert.Equal("Date", b.Cell("A1").GetString())
+            Assert.Equal("No.", b.Cell("A1").GetString())
+            Assert.Equal("Date", b.Cell("B1").GetString())
             Assert.Equal("Balance", b.Cell("J1").GetString())
             Assert.True(b.Cell("A1").Style.Font.Bold)
             Assert.Equal("Papier", b.Cell("D4").GetString())
