@@ -125,14 +125,18 @@ Public Class Frm00Print
         sqlite_Cmd.CommandText = "SELECT Sum(GeldIN) as sgi, Sum(GeldOut) as sgo FROM cb2" & " WHERE (((DatumB)Between " & BerStart & " And " & BerEnde & "))"
         SQLconn1.SetPassword(DbPw)
         SQLconn1.Open()
-        sqlR = sqlite_Cmd.ExecuteReader
-        sqlR.Read()
-        ' SUM returns NULL when no booking falls in the range, so each NULL counts as 0. For
-        ' example, income of 500.00 and expenses of 200.00 give a difference of 300.00.
-        DblSumDiff = IIf(IsDBNull(sqlR.Item("sgi")), 0, sqlR.Item("sgi")) - IIf(IsDBNull(sqlR.Item("sgo")), 0, sqlR.Item("sgo"))
-        SumDiff = Format(DblSumDiff, "#,##0.00 ")
-        sqlR.Close()
-        SQLconn1.Close()
+        Try
+            sqlR = sqlite_Cmd.ExecuteReader
+            sqlR.Read()
+            ' SUM returns NULL when no booking falls in the range, so each NULL counts as 0. For
+            ' example, income of 500.00 and expenses of 200.00 give a difference of 300.00.
+            DblSumDiff = IIf(IsDBNull(sqlR.Item("sgi")), 0, sqlR.Item("sgi")) - IIf(IsDBNull(sqlR.Item("sgo")), 0, sqlR.Item("sgo"))
+            SumDiff = Format(DblSumDiff, "#,##0.00 ")
+        Finally
+            ' Also after a failed read, so that the next Open finds the connection closed.
+            If sqlR IsNot Nothing Then sqlR.Close()
+            SQLconn1.Close()
+        End Try
     End Sub
     Sub U_BerichtFuellen()
         ' Subreport mit dem Bericht Ausgaben und Einnahmen getrennt füllen Report melden keine Steuer als Data Result

@@ -43,11 +43,11 @@ Partial Public Class Frm01Main
             ' With no cdb1 value, the lock date is placed before any realistic booking date.
             Lockdate = StringToDate("19000101")
         Else
-            ' The lock date is never later than the last booking date.
-            If DateEnd < sqlR("MaxLock") Then
+            ' cdb1 holds the lock day as an ISO date with a Gregorian year (Festschreiben). The lock
+            ' date is never later than the last booking date.
+            Lockdate = Date.ParseExact(sqlR("MaxLock"), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
+            If DateEnd < Lockdate Then
                 Lockdate = DateEnd
-            Else
-                Lockdate = sqlR("MaxLock")
             End If
         End If
         sqlR.Close()
@@ -101,7 +101,7 @@ Partial Public Class Frm01Main
                     ' a null rate never reaches the division.
                     If Umsatz > 0 Then OUI = CDbl(Drow("GeldIN") / (100 + Drow("tax")) * Drow("tax"))
                     Saldo = Saldo + Drow("GeldIN")
-                ElseIf Drow("GeldOut") > 0 Then
+                ElseIf Not IsDBNull(Drow("GeldOut")) AndAlso Drow("GeldOut") > 0 Then
                     If Umsatz > 0 Then OUI = CDbl(Drow("GeldOut") / (100 + Drow("tax")) * Drow("tax"))
                     Saldo = (Saldo - Drow("GeldOut"))
                 End If
@@ -118,7 +118,7 @@ Partial Public Class Frm01Main
                     .Rows(r1).Cells(x1).Value = ""
                 Else
                     .Rows(r1).Cells(x1).Value = IIf(Drow("tax") = 0, "", Drow("tax"))
-                    .Rows(r1).Cells(x1).Style.ForeColor = IIf(Drow("GeldOut") > 0, Color.Red, Color.Black)
+                    .Rows(r1).Cells(x1).Style.ForeColor = If(Not IsDBNull(Drow("GeldOut")) AndAlso Drow("GeldOut") > 0, Color.Red, Color.Black)
                 End If
                 x1 = x1 + 1 : .Rows(r1).Cells(x1).Value = IIf(OUI > 0, Format(OUI, "#,##0.00") & " " & Curr, "")
                 x1 = x1 + 1 : .Rows(r1).Cells(x1).Value = IIf(Drow("GeldIN") = 0, "", Format(Drow("GeldIN"), "##,##0.00") & " " & Curr)
@@ -208,11 +208,11 @@ Partial Public Class Frm01Main
             ' Clearing ph also makes CmdImport_Click stop right after ImportBook returns.
             ph = "" : Exit Sub
         End If
-        ' The test is case-sensitive and looks only at the last three characters. A name ending in
-        ' "cdb" goes to the conversion branch.
-        If ph.Substring(ph.Length - 3, 3) = "Cdb" Then  ' this is a Cdb database
-            File.Copy(ph, OrtEigBooks & "\" & SQLdbName)
-            Mydatabase4 = OrtEigBooks & "\" & SQLdbName
+        ' The test looks only at the last three characters, in any case. The copy ends in "Cdb", as
+        ' the list of books wants it.
+        If UCase(ph.Substring(ph.Length - 3, 3)) = "CDB" Then  ' this is a Cdb database
+            File.Copy(ph, OrtEigBooks & "\" & Mid(SQLdbName, 1, CInt(DBNameMy)) & "Cdb")
+            Mydatabase4 = OrtEigBooks & "\" & Mid(SQLdbName, 1, CInt(DBNameMy)) & "Cdb"
         Else                         ' this is an Access MS-Database
             Call NeueSQLerstellen()
             ' A cancel in Frm02NeuerImportName stops the import; Mydatabase4 then names the book
@@ -269,7 +269,7 @@ Partial Public Class Frm01Main
         CaptionMenu()
         ' A copied Cdb book always opens. A converted book opens only with Puk above zero.
         ' Otherwise the message is shown and the file at Mydatabase4 is deleted.
-        If Puk > 0 Or ph.Substring(ph.Length - 3, 3) = "Cdb" Then  ' Has Keys CDB-Password OK 
+        If Puk > 0 Or UCase(ph.Substring(ph.Length - 3, 3)) = "CDB" Then  ' Has Keys CDB-Password OK 
             PictureBox1.Visible = False
             GroupBox1.Visible = False
             Mydatabase1 = Mydatabase4

@@ -826,7 +826,7 @@ Partial Public Class Frm01Main
         End If
         sqlite_Cmd = SQLconn1.CreateCommand()
         sqlite_Cmd.CommandText = "UPDATE cb2 SET cdb1 = @datum"
-        sqlite_Cmd.Parameters.AddWithValue("@datum", Format(Today, "yyyy-MM-dd"))
+        sqlite_Cmd.Parameters.AddWithValue("@datum", Today.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
         SQLconn1.SetPassword(DbPw)
         SQLconn1.Open()
         sqlite_Cmd.ExecuteNonQuery()

@@ -44,8 +44,10 @@ Public Class Frm02VATaendern
                 sqlite_Cmd.ExecuteNonQuery()
 
             Catch ex As Exception
-
-
+                ' Nothing was saved: the message says why, and the dialog stays open.
+                SQLconn1.Close()
+                MsgBox("Error on write" & vbCr & ex.Message)
+                Exit Sub
             End Try
 
             SQLconn1.Close()

@@ -97,8 +97,9 @@ Public Class Frm04DBrenameDelete
     End Sub
 
     Private Sub ButSave_Click(sender As Object, e As EventArgs) Handles ButSave.Click
-        ' An empty or unchanged name leaves edit mode without renaming.
-        If TextBox1.Text = "" Or TextBox1.Text = OrigName Then
+        ' An empty or unchanged name leaves edit mode without renaming; a name without its
+        ' extension, or with it in other letter case, is unchanged too.
+        If TextBox1.Text = "" Or LCase(TextBox1.Text) = LCase(OrigName) Or LCase(TextBox1.Text & ".Cdb") = LCase(OrigName) Then
             ' wenn Textbox leer oder gleich OrigName nicht Speichern !!!
             TextBox1.Text = ""
             OrigName = ""
@@ -108,9 +109,10 @@ Public Class Frm04DBrenameDelete
             ButEnd.Visible = True
             Exit Sub
         End If
-        ' Adds the book extension when missing, e.g. "Haus" becomes "Haus.Cdb".
+        ' Adds the book extension when missing, e.g. "Haus" becomes "Haus.Cdb"; "Haus.cdb" becomes
+        ' "Haus.Cdb", as the list of books only takes that one.
         If Strings.Right(TextBox1.Text, 4) <> ".Cdb" Then
-            TextBox1.Text = TextBox1.Text & ".Cdb"
+            TextBox1.Text = Strings.Left(TextBox1.Text, Len(TextBox1.Text) - IIf(LCase(Strings.Right(TextBox1.Text, 4)) = ".cdb", 4, 0)) & ".Cdb"
         End If
         ' RenameFile takes a bare new name, so the file stays in OrtEigBooks.
         My.Computer.FileSystem.RenameFile(OrtEigBooks & "\" & OrigName, TextBox1.Text)

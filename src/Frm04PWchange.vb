@@ -81,6 +81,10 @@ Public Class Frm04PWchange
             SQLconn1.Open()
             sqlite_Cmd.ExecuteNonQuery()
         Catch ex As Exception
+            ' The password stays as it was: the message says why, and the dialog stays open.
+            SQLconn1.Close()
+            MsgBox("Error on write" & vbCr & ex.Message)
+            Exit Sub
         End Try
         SQLconn1.Close()
         pws = TBnewPW.Text

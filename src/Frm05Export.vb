@@ -17,18 +17,22 @@ Public Class Frm05Export
         ' The password is set before Open so the connection can read the protected database.
         SQLconn1.SetPassword(DbPw)
         SQLconn1.Open()
-        sqlite_Cmd = SQLconn1.CreateCommand()
-        sqlite_Cmd.CommandText = "SELECT min(datumB) as ADAY, max(datumB) as EDAY FROM cb2"
-        sqlR = sqlite_Cmd.ExecuteReader()
-        sqlR.Read()
-        ' Anfang and Ende keep the raw stored datumB values for the file names; the text boxes
-        ' show them converted by StringToDate.
-        Anfang = sqlR("ADAY")
-        TxtStart.Text = StringToDate(sqlR("ADAY"))
-        Ende = sqlR("EDAY")
-        TxtEnd.Text = StringToDate(sqlR("EDAY"))
-        sqlR.Close()
-        SQLconn1.Close()
+        Try
+            sqlite_Cmd = SQLconn1.CreateCommand()
+            sqlite_Cmd.CommandText = "SELECT min(datumB) as ADAY, max(datumB) as EDAY FROM cb2"
+            sqlR = sqlite_Cmd.ExecuteReader()
+            sqlR.Read()
+            ' Anfang and Ende keep the raw stored datumB values for the file names; the text boxes
+            ' show them converted by StringToDate.
+            Anfang = sqlR("ADAY")
+            TxtStart.Text = StringToDate(sqlR("ADAY"))
+            Ende = sqlR("EDAY")
+            TxtEnd.Text = StringToDate(sqlR("EDAY"))
+        Finally
+            ' Also after a failed read, so that the next Open finds the connection closed.
+            If sqlR IsNot Nothing Then sqlR.Close()
+            SQLconn1.Close()
+        End Try
 
         Label3.Text = GetCaption(idLang, "l136")
         Label2.Text = GetCaption(idLang, "to")
@@ -153,6 +157,8 @@ Public Class Frm05Export
         ChEx = False
         Dim obj As Object
         obj = CreateObject("Excel.Application", "")
+        ' Only the test needed it; Quit ends the hidden instance again.
+        obj.Quit()
         On Error GoTo 0
         Exit Sub
 L0:

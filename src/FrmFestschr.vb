@@ -42,6 +42,10 @@ Public Class FrmFestschr
             ' Fest is already changed in memory, so it holds the choice even if this write fails.
             sqlite_Cmd.ExecuteNonQuery()
         Catch ex As Exception
+            ' The message says the choice was not saved, and the dialog stays open.
+            SQLconn1.Close()
+            MsgBox("Error on write" & vbCr & ex.Message)
+            Exit Sub
         End Try
         SQLconn1.Close()
         Close()

@@ -38,12 +38,14 @@ Public Class FrmMsgDateMoney
                     SQLconn1.SetPassword(DbPw)
                     SQLconn1.Open()
                     sqlite_Cmd.ExecuteNonQuery()
+                    ' The switch changes only once the setting is saved.
+                    MoneyCheck = 1
+                    Frm01Main.KGein.Checked = False
+                    Frm01Main.KGaus.Checked = True
                 Catch ex As Exception
+                    MsgBox("Error on write" & vbCr & ex.Message)
                 End Try
                 SQLconn1.Close()
-                MoneyCheck = 1
-                Frm01Main.KGein.Checked = False
-                Frm01Main.KGaus.Checked = True
             ElseIf ZuSpaet Then
                 sqlite_Cmd = SQLconn1.CreateCommand()
                 sqlite_Cmd.CommandText = "Update Besitzer set checkDate = 1"
@@ -51,12 +53,14 @@ Public Class FrmMsgDateMoney
                     SQLconn1.SetPassword(DbPw)
                     SQLconn1.Open()
                     sqlite_Cmd.ExecuteNonQuery()
+                    ' The switch changes only once the setting is saved.
+                    DateCheck = 1
+                    Frm01Main.CDein.Checked = False
+                    Frm01Main.CDaus.Checked = True
                 Catch ex As Exception
+                    MsgBox("Error on write" & vbCr & ex.Message)
                 End Try
                 SQLconn1.Close()
-                DateCheck = 1
-                Frm01Main.CDein.Checked = False
-                Frm01Main.CDaus.Checked = True
             End If
         End If
         ' Both flags are cleared on every close, so the caller must set one again before the next

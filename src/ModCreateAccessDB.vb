@@ -84,12 +84,15 @@ Module ModCreateAccessDB
         DB_Conn = Nothing
 
         FillAccessDB()
+        CreatedNewDB = True
         Exit Function
 ErrHandler:
         If Err.Number <> 0 Then
             MsgBox("Error Creating Database." & Chr(13) & CStr(Err.Number) & Chr(13) & Err.Description)
             TmpADOXTbl = Nothing
             AccessDB = Nothing
+            ' A connection still open would keep the file locked.
+            If DB_Conn IsNot Nothing AndAlso DB_Conn.State = 1 Then DB_Conn.Close()
             DB_Conn = Nothing
         Else
             Exit Function

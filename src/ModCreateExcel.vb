@@ -256,6 +256,7 @@ Module ModCreateExcel
         FrmXmessage.ButLeft.Visible = False
         FrmXmessage.BackColor = Color.DarkGreen
         FrmXmessage.ShowDialog()
+        CreatedNewExcel2Sp = True
 
 ' Reached after success too, where Err.Number is 0. After an error the confirmation dialog is
 ' skipped.
@@ -263,7 +264,7 @@ L0:
         If Err.Number Then
             MsgBox("Error Creating Excel File " & vbCr & Err.Number & vbCr & Err.Description)
             If ChEx = False Then
-                If oExcel IsNot Nothing Then oExcel.Quit()
+                If oExcel IsNot Nothing Then oExcel.DisplayAlerts = False : oExcel.Quit() : oExcel = Nothing
             Else
                 ' Leaves the template connection closed so the next call can set its connection
                 ' string.
@@ -455,6 +456,7 @@ L0:
                 tax3 = 0
 
                 netto = 0
+                dGeldIn = 0
                 tax3 = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
                 dTax = tax3
 
@@ -502,12 +504,13 @@ L0:
         FrmXmessage.ButLeft.Visible = False
         FrmXmessage.BackColor = Color.DarkGreen
         FrmXmessage.ShowDialog()
+        CreatedNewExcel1Sp = True
 
 L0:
         If Err.Number Then
             MsgBox("Error Creating Excel.xlsx " & vbCr & Err.Number & vbCr & Err.Description)
             ' Both cleanup steps run whichever path was taken.
-            If oExcel IsNot Nothing Then oExcel.quit()
+            If oExcel IsNot Nothing Then oExcel.DisplayAlerts = False : oExcel.Quit() : oExcel = Nothing
             xlsconn.Close()
 
         End If

@@ -17,15 +17,18 @@ Module ModCreateText
         ' BETWEEN includes both end dates; the ordering fixes the line order that the running
         ' balance follows.
         sqDA = New SQLite.SQLiteDataAdapter("select * from cb2 WHERE ((DatumB) Between " & sFromD & " And " & sUntilD & ")  order by DatumB,sNUM,sTXT", SQLconn1)
-        sqDA.Fill(sqDS, "Txt")
-        SQLconn1.Close
+        Try
+            sqDA.Fill(sqDS, "Txt")
+        Finally
+            SQLconn1.Close
+        End Try
 
         ' FileMode.Create overwrites an existing file at this path.
         Dim objStreamToFill As New System.IO.FileStream(sDestDBPath, IO.FileMode.Create)
         Dim objDateiMacher As New System.IO.StreamWriter(objStreamToFill)
 
-        objDateiMacher.WriteLine(Booktitel & " - " & Frm05Export.TxtStart.Text & " - " & Frm05Export.TxtEnd.Text)
-        objDateiMacher.WriteLine("#;" & GetCaption(idLang, "l119") & ";" & GetCaption(idLang, "40") & ";" & GetCaption(idLang, "41") & ";" & GetCaption(idLang, "54") & ";%;" & MWStBez & ";" & GetCaption(idLang, "Lagin") & ";" & GetCaption(idLang, "44") & ";" & GetCaption(idLang, "45") & ";" & GetCaption(idLang, "DBlock"))
+        objDateiMacher.WriteLine(Feld(Booktitel & " - " & Frm05Export.TxtStart.Text & " - " & Frm05Export.TxtEnd.Text))
+        objDateiMacher.WriteLine("#;" & GetCaption(idLang, "l119") & ";" & GetCaption(idLang, "40") & ";" & GetCaption(idLang, "41") & ";" & GetCaption(idLang, "54") & ";%;" & Feld(MWStBez) & ";" & GetCaption(idLang, "Lagin") & ";" & GetCaption(idLang, "44") & ";" & GetCaption(idLang, "45") & ";" & GetCaption(idLang, "DBlock"))
 
         ' The balance starts at zero, so it sums only entries inside the chosen range.
         tmpPos = 0
@@ -69,13 +72,23 @@ Module ModCreateText
             sPos = Format(tmpPos, "#0.00")
             ' A missing cdb1 value is written as "0".
             sTmp3 = CType(IIf(Not IsDBNull(sqRow("cdb1")), sqRow("cdb1"), "0"), String)
-            objDateiMacher.WriteLine(sLFDnr & ";" & sliesb & ";" & sEsName & ";" & sTmp1 & ";" & sTmp2 & ";" & sMwStS & ";" & sBrut & ";" & sDS1 & ";" & sDS2 & ";" & sPos & ";" & sTmp3)
+            objDateiMacher.WriteLine(sLFDnr & ";" & sliesb & ";" & Feld(sEsName) & ";" & Feld(sTmp1) & ";" & Feld(sTmp2) & ";" & sMwStS & ";" & sBrut & ";" & sDS1 & ";" & sDS2 & ";" & sPos & ";" & sTmp3)
         Next
         objDateiMacher.Close()
+        createText = True
 
         Frm01Main.ProgressBar1.Visible = False
 
         Return createText
+    End Function
+
+    ''' <summary>
+    ''' A text that holds the delimiter, a quote or a line break goes in quotes, its quotes doubled,
+    ''' so that it stays one field.
+    ''' </summary>
+    Private Function Feld(ByVal text As String) As String
+        If InStr(text, ";") = 0 And InStr(text, Chr(34)) = 0 And InStr(text, vbCr) = 0 And InStr(text, vbLf) = 0 Then Return text
+        Return Chr(34) & Replace(text, Chr(34), Chr(34) & Chr(34)) & Chr(34)
     End Function
 
 

@@ -189,8 +189,11 @@ Module ModFunctions
         sqlite_Cmd.CommandText = sqlite_string
         SQLconn1.SetPassword(DbPw)
         SQLconn1.Open()
-        sqlite_Cmd.ExecuteNonQuery()
-        SQLconn1.Close()
+        Try
+            sqlite_Cmd.ExecuteNonQuery()
+        Finally
+            SQLconn1.Close()
+        End Try
     End Sub
 
     Public Function CheckFCP() As Boolean

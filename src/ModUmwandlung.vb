@@ -13,13 +13,13 @@ Module ModUmwandlung
         End If
     End Function
     ''' <summary>
-    ''' Only the first apostrophe is replaced; any later ones stay.
+    ''' Every apostrophe is replaced, so none is left to end a quoted query string.
     ''' </summary>
     Public Function ChangeApostroph(Apostroph) As Object    ' von ' zu ’                 '6.5.15
         If InStr(1, Apostroph, "'", vbBinaryCompare) > 0 Then
             wo = InStr(1, Apostroph, "'", vbBinaryCompare)
             ges = Len(Apostroph)
-            Return Left(Apostroph, wo - 1) & "’" & Right(Apostroph, ges - wo)
+            Return Replace(Apostroph, "'", "’")
         Else
             Return IIf(Apostroph <> "", Apostroph, "")
         End If
@@ -35,7 +35,9 @@ Module ModUmwandlung
         Return jahr & monat & tag
     End Function
     Public Function StringToDate(ByVal givenString As String) As DateTime
-        Dim culture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentCulture
+        ' GetGlobalDate writes Gregorian years, so they are read in the invariant culture, whatever
+        ' calendar the user's culture has (the Thai one counts 543 years more).
+        Dim culture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
         ' Inverse of GetGlobalDate; anything but eight digits in that pattern throws a
         ' FormatException.
         Dim datum As DateTime = DateTime.ParseExact(givenString, "yyyyMMdd", culture)

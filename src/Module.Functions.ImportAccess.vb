@@ -48,9 +48,9 @@ wieder7:
         SQLconn4.Close()
 
         If ph <> "" Then
-            ' Only a source ending in "fcp" is read from Access. Any other path still gets the
-            ' empty tables.
-            If ph.Substring(ph.Length - 3, 3) = "fcp" Then
+            ' Only a source ending in "fcp", in any case, is read from Access. Any other path still
+            ' gets the empty tables.
+            If LCase(ph.Substring(ph.Length - 3, 3)) = "fcp" Then
                 Accessdbeinlesen()
                 ' Entries are copied only when rows were read, but the owner row is always copied.
                 If AccT.Rows.Count > 0 Then DB2AccessInSQlite()
@@ -167,6 +167,7 @@ wieder7:
                 Try
                     sqlite_Cmd.ExecuteNonQuery()
                 Catch ex As Exception
+                    MsgBox("Error on write" & vbCr & ex.Message)
                 End Try
 
                 zaehl = zaehl + 1
@@ -243,7 +244,7 @@ wieder7:
         Else
             KeinGeld = dr.Item("keinGeld")
         End If
-        If dr.FieldCount < 14 Then
+        If dr.FieldCount < 15 Then
             Backuppfad = "C:\"
         Else
             Backuppfad = dr.Item("Backup")
@@ -272,6 +273,7 @@ wieder7:
         Try
             sqlite_Cmd.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox("Error on write" & vbCr & ex.Message)
         End Try
 
         'pruefsumme aktualisieren
@@ -336,6 +338,7 @@ wieder7:
         Try
             sqlite_Cmd.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox("Error on write" & vbCr & ex.Message)
         End Try
         SQLconn4.Close()
         ' Reset so the start-screen fill runs only once.

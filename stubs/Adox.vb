@@ -13,6 +13,13 @@ Namespace Global.ADODB
         Public Sub Close()
             Verbindung.Close()
         End Sub
+
+        ' 1 is adStateOpen, 0 adStateClosed.
+        Public ReadOnly Property State As Integer
+            Get
+                Return If(Verbindung.Lite IsNot Nothing, 1, 0)
+            End Get
+        End Property
     End Class
 End Namespace
 

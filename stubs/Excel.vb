@@ -5,6 +5,7 @@ Namespace Global.Excel
     <Runtime.InteropServices.ProgId("Excel.Application")>
     Public Class Application
         Public ReadOnly Property Workbooks As New Workbooks
+        Public Property DisplayAlerts As Boolean = True
 
         Public Sub Quit()
         End Sub

@@ -133,6 +133,25 @@ Public Class BuchungTests
     End Sub
 
     <Fact>
+    Public Sub UnterThailaendischemKalenderBleibenDatenUndSperrtagGregorianisch()
+        Dim a As String = Buch()
+        Ausfuehren(a, "UPDATE cb2 SET cdb1 = '2026-03-01'")
+        Ausfuehren(a, "UPDATE Besitzer SET Bes2 = '1'")
+        Dim vorher = Threading.Thread.CurrentThread.CurrentCulture
+        ' The Thai culture counts its years 543 ahead of the stored Gregorian ones.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("th-TH")
+        Try
+            Starten()
+            Assert.Equal(New Date(2026, 3, 5), DateEnd)
+            Assert.Equal(New Date(2026, 3, 1), Lockdate)
+            Haupt.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = vorher
+        End Try
+        Assert.Equal(Today.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture), Lesen(a, "SELECT MIN(cdb1) FROM cb2"))
+    End Sub
+
+    <Fact>
     Public Sub NachfrageVorDemFestschreibenKannAbgelehntWerden()
         Dim a As String = Buch()
         Starten()

@@ -51,11 +51,13 @@ Public Class ExportTests
     <Fact>
     Public Sub TextdateiHatBestandUndMwStAnteil()
         Oeffnen(2)
+        ' A description that holds the delimiter stays one field.
+        Ausfuehren(Buch, "UPDATE cb2 SET Beschreibung = 'Verkauf; bar' WHERE lfdNr = '2'")
         Exportieren(Function() Forms.Frm05Export.RBtext)
         Dim z = File.ReadAllLines(Datei(".Txt"))
         Assert.Equal(5, z.Length)
         Assert.StartsWith("#;Date;Receipt no.;Description;Category;%;", z(1))
-        Assert.Equal("2;" & CStr(New Date(2026, 3, 2)) & ";2;Verkauf;Waren;19;" & Format(19, "#0.00") & ";" & Format(119, "#0.00") & ";" & Format(0, "#0.00") & ";" & Format(319, "#0.00") & ";0", z(3))
+        Assert.Equal("2;" & CStr(New Date(2026, 3, 2)) & ";2;""Verkauf; bar"";Waren;19;" & Format(19, "#0.00") & ";" & Format(119, "#0.00") & ";" & Format(0, "#0.00") & ";" & Format(319, "#0.00") & ";0", z(3))
         Assert.EndsWith(";" & Format(0.7, "#0.00") & ";" & Format(0, "#0.00") & ";" & Format(10.7, "#0.00") & ";" & Format(308.3, "#0.00") & ";0", z(4))
     End Sub
 

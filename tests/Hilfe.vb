@@ -70,6 +70,28 @@ Public MustInherit Class Hilfe
         Return Antworten(Function() Forms.FrmXmessage, Sub(f) Forms.FrmXmessage.ButRight.PerformClick())
     End Function
 
+    ''' <summary>Answers a MsgBox, which Mono shows as its MessageBoxForm; its texts are noted in Gesehen.</summary>
+    Protected Function MsgBoxBestaetigen() As Timer
+        Return Antworten(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm"),
+                         Sub(f)
+                             Gesehen.Add(String.Join("|", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                             f.Close()
+                         End Sub)
+    End Function
+
+    ''' <summary>Holds a book locked, as another program can, until the result is disposed: writes to it fail.</summary>
+    Protected Function Sperren(datei As String) As IDisposable
+        Dim c As New System.Data.SQLite.SQLiteConnection("Data Source=" & datei)
+        c.SetPassword(DbPw)
+        c.Open()
+        ' The command is disposed at once: a command left open would keep the lock past Dispose.
+        Using cmd = c.CreateCommand()
+            cmd.CommandText = "BEGIN EXCLUSIVE"
+            cmd.ExecuteNonQuery()
+        End Using
+        Return c
+    End Function
+
     ''' <summary>Makes a book through the program's own NeueSQLerstellen, as Frm03NewBook does.</summary>
     Protected Function BuchAnlegen(name As String, titel As String, Optional name1 As String = "Anna") As String
         Directory.CreateDirectory(OrtEigBooks)

@@ -11,8 +11,11 @@ Public Class ImportTests
                          End Sub)
     End Function
 
-    ''' <summary>An older book: a file of the Jet stand-in with cb2 and Besitzer in the old layout.</summary>
-    Private Function AltesBuch(pws As String) As String
+    ''' <summary>
+    ''' An older book: a file of the Jet stand-in with cb2 and Besitzer in the old layout; the oldest
+    ''' owner tables end before the Backup column.
+    ''' </summary>
+    Private Function AltesBuch(pws As String, Optional mitBackup As Boolean = True) As String
         Dim datei As String = Ordner & "Alt.fcp"
         Using c As New System.Data.SQLite.SQLiteConnection("Data Source=" & datei)
             c.Open()
@@ -20,8 +23,8 @@ Public Class ImportTests
             cmd.CommandText = "CREATE TABLE cb2 (id INTEGER, date TEXT, lfdNr TEXT, text TEXT, tax INTEGER, [in] DOUBLE, out DOUBLE, rest DOUBLE, sNUM INTEGER, sTXT TEXT, Text2 TEXT);" &
                 "INSERT INTO cb2 VALUES (1, '2020-01-05 00:00:00', '1', 'Einlage', NULL, 200, 0, 200, 1, '1', '-');" &
                 "INSERT INTO cb2 VALUES (2, '2020-02-10 00:00:00', '2', 'Toner', 19, 0, 59.5, 140.5, 2, '2', 'Büro');" &
-                "CREATE TABLE Besitzer (name1 TEXT, name2 TEXT, street TEXT, plz TEXT, ort TEXT, email TEXT, Regnumber TEXT, Pws TEXT, Kind TEXT, register TEXT, idLang TEXT, checkDate INTEGER, keinGeld INTEGER, Backup TEXT);" &
-                "INSERT INTO Besitzer VALUES ('Otto', 'Alt', 'Gasse 2', '54321', 'Dorf', 'o@a.de', '€', @pws, 'Altkasse', '0', 'German', 0, 1, '/tmp');"
+                "CREATE TABLE Besitzer (ID INTEGER, name1 TEXT, name2 TEXT, street TEXT, plz TEXT, ort TEXT, email TEXT, Regnumber TEXT, Pws TEXT, Kind TEXT, register TEXT, idLang TEXT, checkDate INTEGER, keinGeld INTEGER" & If(mitBackup, ", Backup TEXT", "") & ");" &
+                "INSERT INTO Besitzer VALUES (1, 'Otto', 'Alt', 'Gasse 2', '54321', 'Dorf', 'o@a.de', '€', @pws, 'Altkasse', '0', 'German', 0, 1" & If(mitBackup, ", '/tmp'", "") & ");"
             cmd.Parameters.AddWithValue("@pws", pws)
             cmd.ExecuteNonQuery()
         End Using
@@ -54,11 +57,20 @@ Public Class ImportTests
         End Using
         Assert.Contains(Gesehen, Function(g) g.Contains("A book of this name exists already. Nothing was copied."))
         Assert.Equal("Altes Buch", Lesen(OrtEigBooks & "/Alt.Cdb", "SELECT Kind FROM Besitzer"))
+
+        ' A book whose extension is written in lower case is copied too, as a .Cdb.
+        File.Copy(quelle, Ordner & "Quelle/Neu.cdb")
+        Ausfuehren(Ordner & "Quelle/Neu.cdb", "UPDATE Besitzer SET Kind = 'Neues Buch'")
+        Using t = DateiWaehlen(Ordner & "Quelle/Neu.cdb"), m = MeldungBestaetigen()
+            Menue(Haupt.KeyImport)
+        End Using
+        Assert.Contains("Neu.Cdb", Directory.GetFiles(OrtEigBooks).Select(Function(d) Path.GetFileName(d)))
+        Assert.Equal("Neues Buch", Haupt.LblBooktitel.Text)
     End Sub
 
     <Fact>
     Public Sub AltesBuchWirdMitBuchungenUndBesitzerUmgewandelt()
-        Dim alt As String = AltesBuch("")
+        Dim alt As String = AltesBuch("", mitBackup:=False)
         ' Converting needs a registered program; the test sets the level behind the check.
         Puk = 5
         ZumImport()
@@ -69,7 +81,7 @@ Public Class ImportTests
         Assert.NotEqual("SQLite format 3", Text.Encoding.ASCII.GetString(File.ReadAllBytes(neu), 0, 15))
         Assert.Equal("20200105|200.0||0.0", Lesen(neu, "SELECT DatumB || '|' || GeldIN || '|' || Categorie || '|' || Tax FROM cb2 WHERE lfdNr = '1'"))
         Assert.Equal("20200210|59.5|Büro|19.0", Lesen(neu, "SELECT DatumB || '|' || GeldOut || '|' || Categorie || '|' || Tax FROM cb2 WHERE lfdNr = '2'"))
-        Assert.Equal("Otto|Gasse 2|Altkasse|de|1", Lesen(neu, "SELECT Name1 || '|' || street || '|' || Kind || '|' || idlang || '|' || keinGeld FROM Besitzer"))
+        Assert.Equal("Otto|Gasse 2|Altkasse|de|1|C:\", Lesen(neu, "SELECT Name1 || '|' || street || '|' || Kind || '|' || idlang || '|' || keinGeld || '|' || Backuppfad FROM Besitzer"))
         Assert.True(Haupt.G1.Visible)
         Assert.Equal("Altkasse", Haupt.LblBooktitel.Text)
     End Sub
@@ -107,5 +119,6 @@ Public Class ImportTests
         Assert.Contains(Gesehen, Function(g) g.Contains("The password is wrong."))
         Assert.True(Haupt.G1.Visible)
         Assert.Equal("Altkasse", Haupt.LblBooktitel.Text)
+        Assert.Equal("/tmp", Lesen(OrtEigBooks & "/Alt.Cdb", "SELECT Backuppfad FROM Besitzer"))
     End Sub
 End Class

@@ -57,13 +57,32 @@ Public Class MenueTests
         Using t = Antworten(Function() Forms.Frm04DBrenameDelete, Sub(f)
                                                                     Forms.Frm04DBrenameDelete.TextBox1.Text = "Zweit.Cdb"
                                                                     Forms.Frm04DBrenameDelete.ButEdit.PerformClick()
-                                                                    Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt"
+                                                                    Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt.cdb"
                                                                     Forms.Frm04DBrenameDelete.ButSave.PerformClick()
                                                                 End Sub)
             Menue(Haupt.KeyBuchL)
         End Using
-        Assert.True(File.Exists(OrtEigBooks & "/Dritt.Cdb"))
+        ' The name keeps one extension, spelt as the list of books takes it.
+        Assert.Contains("Dritt.Cdb", Directory.GetFiles(OrtEigBooks).Select(Function(d) Path.GetFileName(d)))
         Assert.False(File.Exists(OrtEigBooks & "/Zweit.Cdb"))
+
+        ' Taking away only the extension leaves the name as it is: nothing is renamed.
+        Dim fehler As Exception = Nothing
+        Using t = Antworten(Function() Forms.Frm04DBrenameDelete, Sub(f)
+                                                                    Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt.Cdb"
+                                                                    Forms.Frm04DBrenameDelete.ButEdit.PerformClick()
+                                                                    Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt"
+                                                                    Try
+                                                                        Forms.Frm04DBrenameDelete.ButSave.PerformClick()
+                                                                    Catch ex As Exception
+                                                                        fehler = ex
+                                                                    End Try
+                                                                    f.Close()
+                                                                End Sub)
+            Menue(Haupt.KeyBuchL)
+        End Using
+        Assert.Null(fehler)
+        Assert.True(File.Exists(OrtEigBooks & "/Dritt.Cdb"))
 
         Using t = Antworten(Function() Forms.Frm04DBrenameDelete, Sub(f)
                                                                     Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt.Cdb"
@@ -114,6 +133,22 @@ Public Class MenueTests
         Assert.Equal("USt", Lesen(a, "SELECT MWStBez FROM Besitzer"))
         Assert.Equal("USt", Haupt.G1.Columns(6).HeaderText)
 
+        ' While another program holds the book locked, the name is not saved, and the dialog says so.
+        Dim sperre = Sperren(a), offen As Boolean
+        Using m = MsgBoxBestaetigen(), t = Antworten(Function() Forms.Frm02VATaendern, Sub(f)
+                                                                                          Forms.Frm02VATaendern.TxtBoxMWST.Text = "MwSt"
+                                                                                          Forms.Frm02VATaendern.ButSave.PerformClick()
+                                                                                          offen = Forms.Frm02VATaendern.Visible
+                                                                                          sperre.Dispose()
+                                                                                          Forms.Frm02VATaendern.ButCancel.PerformClick()
+                                                                                      End Sub)
+            Menue(Haupt.KeyBezMWSt)
+        End Using
+        Assert.True(offen)
+        Assert.Contains(Gesehen, Function(g) g.Contains("Error on write"))
+        Assert.Equal("USt", Lesen(a, "SELECT MWStBez FROM Besitzer"))
+        Assert.Equal("USt", Haupt.G1.Columns(6).HeaderText)
+
         Haupt.ColorDialog1.Color = Color.FromArgb(255, 10, 20, 30)
         Using t = Knopf("OK")
             Menue(Haupt.KeyFarbbox)
@@ -147,15 +182,22 @@ Public Class MenueTests
     <Fact>
     Public Sub NeuesPasswortWirdBeimOeffnenVerlangtUndFalschesAltesAbgewiesen()
         Dim a As String = Buch()
+        ' The first save finds the book locked by another program: the password stays unset.
+        Dim sperre = Sperren(a), gesperrt As String = Nothing
         Using t = Antworten(Function() Forms.Frm04NewPW, Sub(f)
                                                            Forms.Frm04NewPW.TBnewPW.Text = "geheim"
                                                            Forms.Frm04NewPW.TBikPW.Text = "geheim"
-                                                           Using m = MeldungBestaetigen()
+                                                           Using m = MeldungBestaetigen(), b = MsgBoxBestaetigen()
+                                                               Forms.Frm04NewPW.ButSave.PerformClick()
+                                                               gesperrt = pws
+                                                               sperre.Dispose()
                                                                Forms.Frm04NewPW.ButSave.PerformClick()
                                                            End Using
                                                        End Sub)
             Menue(Haupt.KeyPasswort)
         End Using
+        Assert.Equal("", gesperrt)
+        Assert.Contains(Gesehen, Function(g) g.Contains("Error on write"))
         Assert.Equal("geheim", Lesen(a, "SELECT PWS FROM Besitzer"))
         Schliessen()
         Forms.Frm01Main = Nothing
@@ -184,6 +226,12 @@ Public Class MenueTests
                                                                   Forms.Frm04PWchange.TBikPW.Text = "neu"
                                                                   Forms.Frm04PWchange.ButSave.Focus()
                                                                   Forms.Frm04PWchange.ButSave.PerformClick()
+                                                                  ' The right old password, but the book is locked by another program.
+                                                                  Forms.Frm04PWchange.TBoldPW.Text = "geheim"
+                                                                  Using schloss = Sperren(a), b = MsgBoxBestaetigen()
+                                                                      Forms.Frm04PWchange.ButSave.Focus()
+                                                                      Forms.Frm04PWchange.ButSave.PerformClick()
+                                                                  End Using
                                                                   Forms.Frm04PWchange.ButCancel.Focus()
                                                                   Forms.Frm04PWchange.ButCancel.PerformClick()
                                                               End Using
@@ -191,6 +239,8 @@ Public Class MenueTests
             Menue(Haupt.KeyPasswort)
         End Using
         Assert.Contains(Gesehen, Function(g) g.Contains("The old password is wrong."))
+        Assert.Equal(2, Gesehen.Where(Function(g) g.Contains("Error on write")).Count())
+        Assert.Equal("geheim", pws)
         Assert.Equal("geheim", Lesen(a, "SELECT PWS FROM Besitzer"))
     End Sub
 

@@ -119,10 +119,12 @@ Public Class StartTests
         Dim a As String = BuchAnlegen("Laden", "Ladenkasse")
         Ausfuehren(a, "INSERT INTO cb2 (DatumB, lfdNr, Beschreibung, Categorie, Tax, GeldIN, GeldOut) VALUES ('20260110', '1', 'Verkauf', 'Waren', 19, 119, 0)")
         Ausfuehren(a, "INSERT INTO cb2 (DatumB, lfdNr, Beschreibung, Categorie, Tax, GeldIN, GeldOut) VALUES ('20260111', '2', 'Papier', '', 7, 0, 10.7)")
+        ' A booking without an expense amount leaves the balance as it is.
+        Ausfuehren(a, "INSERT INTO cb2 (DatumB, lfdNr, Beschreibung, Categorie, Tax, GeldIN, GeldOut) VALUES ('20260112', '3', 'Notiz', '', 0, 0, NULL)")
         Starten()
         Assert.Equal("Anna Muster", Haupt.LblName1und2.Text)
         Assert.Equal("Weg 1, 12345 Stadt", Haupt.LblAdresse.Text)
-        Assert.Equal(2, Haupt.G1.RowCount)
+        Assert.Equal(3, Haupt.G1.RowCount)
         Assert.Equal("19", CStr(Haupt.G1.Rows(0).Cells(5).Value))
         Assert.StartsWith(Format(19, "#,##0.00"), CStr(Haupt.G1.Rows(0).Cells(6).Value))
         Assert.StartsWith(Format(0.7, "#,##0.00"), CStr(Haupt.G1.Rows(1).Cells(6).Value))
