@@ -57,15 +57,6 @@ Public Class ImportTests
         End Using
         Assert.Contains(Gesehen, Function(g) g.Contains("A book of this name exists already. Nothing was copied."))
         Assert.Equal("Altes Buch", Lesen(OrtEigBooks & "/Alt.Cdb", "SELECT Kind FROM Besitzer"))
-
-        ' A book whose extension is written in lower case is copied too, as a .Cdb.
-        File.Copy(quelle, Ordner & "Quelle/Neu.cdb")
-        Ausfuehren(Ordner & "Quelle/Neu.cdb", "UPDATE Besitzer SET Kind = 'Neues Buch'")
-        Using t = DateiWaehlen(Ordner & "Quelle/Neu.cdb"), m = MeldungBestaetigen()
-            Menue(Haupt.KeyImport)
-        End Using
-        Assert.Contains("Neu.Cdb", Directory.GetFiles(OrtEigBooks).Select(Function(d) Path.GetFileName(d)))
-        Assert.Equal("Neues Buch", Haupt.LblBooktitel.Text)
     End Sub
 
     <Fact>

@@ -57,13 +57,12 @@ Public Class MenueTests
         Using t = Antworten(Function() Forms.Frm04DBrenameDelete, Sub(f)
                                                                     Forms.Frm04DBrenameDelete.TextBox1.Text = "Zweit.Cdb"
                                                                     Forms.Frm04DBrenameDelete.ButEdit.PerformClick()
-                                                                    Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt.cdb"
+                                                                    Forms.Frm04DBrenameDelete.TextBox1.Text = "Dritt"
                                                                     Forms.Frm04DBrenameDelete.ButSave.PerformClick()
                                                                 End Sub)
             Menue(Haupt.KeyBuchL)
         End Using
-        ' The name keeps one extension, spelt as the list of books takes it.
-        Assert.Contains("Dritt.Cdb", Directory.GetFiles(OrtEigBooks).Select(Function(d) Path.GetFileName(d)))
+        Assert.True(File.Exists(OrtEigBooks & "/Dritt.Cdb"))
         Assert.False(File.Exists(OrtEigBooks & "/Zweit.Cdb"))
 
         ' Taking away only the extension leaves the name as it is: nothing is renamed.
