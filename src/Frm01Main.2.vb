@@ -211,8 +211,8 @@ Partial Public Class Frm01Main
         ' The test looks only at the last three characters, in any case. The copy ends in "Cdb", as
         ' the list of books wants it.
         If UCase(ph.Substring(ph.Length - 3, 3)) = "CDB" Then  ' this is a Cdb database
-            File.Copy(ph, OrtEigBooks & "\" & Mid(SQLdbName, 1, CInt(DBNameMy)) & "Cdb")
             Mydatabase4 = OrtEigBooks & "\" & Mid(SQLdbName, 1, CInt(DBNameMy)) & "Cdb"
+            File.Copy(ph, Mydatabase4)
         Else                         ' this is an Access MS-Database
             Call NeueSQLerstellen()
             ' A cancel in Frm02NeuerImportName stops the import; Mydatabase4 then names the book
