@@ -1,4 +1,4 @@
-' Jobs 4 to 6: bookings, the warnings, the day lock and the search.
+' Bookings, the warnings, the day lock and the search.
 Public Class BuchungTests
     Inherits Hilfe
 

@@ -1,4 +1,4 @@
-' Jobs 7 and 8: the evaluation and the printed reports.
+' The evaluation and the printed reports.
 Public Class DruckTests
     Inherits Hilfe
 

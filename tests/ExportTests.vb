@@ -1,4 +1,4 @@
-' Job 9: export to Excel (two and one column), Access and text.
+' Export to Excel (two and one column), Access and text.
 Public Class ExportTests
     Inherits Hilfe
 

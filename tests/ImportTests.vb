@@ -1,4 +1,4 @@
-' Job 10: import of a .Cdb book and of an older Access book (.fcp).
+' Import of a .Cdb book and of an older Access book (.fcp).
 Public Class ImportTests
     Inherits Hilfe
 

@@ -1,4 +1,4 @@
-' Jobs 11 to 13: the books, settings and help menus.
+' The books, settings and help menus.
 Public Class MenueTests
     Inherits Hilfe
 

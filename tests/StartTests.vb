@@ -1,4 +1,4 @@
-' Job 1 to 3: the start with no book, with several books, and the open book.
+' The start with no book, with several books, and the open book.
 Public Class StartTests
     Inherits Hilfe
 
