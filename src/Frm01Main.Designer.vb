@@ -5,19 +5,9 @@ Partial Class Frm01Main
     Private SumRest As String
     Private LastNr As String
     Private LastDay As String
-    Private a As Integer
-    Private b As Integer
-    Private c As Integer
-    Private d As Integer
-    Private e As Integer
-    Private g As Integer
-    Private h As Integer
-    Private f As Integer
-    Private k As Integer
-    Private j As Integer
-    Private l As Integer
-    Private m As Integer
-    Private ANZ As Integer
+    Private InnenBreite As Integer
+    Private InnenHoehe As Integer
+    Private GridBreite As Integer
 
     Private components As System.ComponentModel.IContainer
 

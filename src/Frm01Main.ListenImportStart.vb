@@ -3,13 +3,13 @@ Imports System.IO
 Partial Public Class Frm01Main
     Inherits Form
     Public Sub FillG1()
-        Dim OUI As Double
+        Dim MwStBetrag As Double
         Dim sRec As Integer
         Dim x1 As Integer
         Dim DTx As String
         Dim Drow As DataRow
         Dim Saldo As Double
-        Dim Umsatz As Double
+        Dim Steuersatz As Double
         SQLconn1.SetPassword(DbPw)
         SQLconn1.Open()
         sqlite_Cmd = SQLconn1.CreateCommand
@@ -90,19 +90,19 @@ Partial Public Class Frm01Main
                 .RowCount = sqDT.Rows.Count
                 sRec = sqDT.Rows.Count
                 Drow = sqDT.Rows(r1)
-                Umsatz = 0
-                OUI = 0
-                Umsatz = IIf(IsDBNull(Drow("tax")) = False, Drow("tax"), 0)
+                Steuersatz = 0
+                MwStBetrag = 0
+                Steuersatz = IIf(IsDBNull(Drow("tax")) = False, Drow("tax"), 0)
                 ' GeldIN takes precedence. A row with both amounts above zero is counted only as
                 ' income, and a row with neither leaves the balance unchanged.
                 If Drow("GeldIN") > 0 Then
                     ' Extracts the tax contained in a gross amount. For example, 119.00 at 19
                     ' gives 119 / 119 * 19 = 19.00. This only runs when the rate is above zero, so
                     ' a null rate never reaches the division.
-                    If Umsatz > 0 Then OUI = CDbl(Drow("GeldIN") / (100 + Drow("tax")) * Drow("tax"))
+                    If Steuersatz > 0 Then MwStBetrag = Drow("GeldIN") / (100 + Drow("tax")) * Drow("tax")
                     Saldo = Saldo + Drow("GeldIN")
                 ElseIf Not IsDBNull(Drow("GeldOut")) AndAlso Drow("GeldOut") > 0 Then
-                    If Umsatz > 0 Then OUI = CDbl(Drow("GeldOut") / (100 + Drow("tax")) * Drow("tax"))
+                    If Steuersatz > 0 Then MwStBetrag = Drow("GeldOut") / (100 + Drow("tax")) * Drow("tax")
                     Saldo = (Saldo - Drow("GeldOut"))
                 End If
                 ' x1 walks the columns in a fixed order: ID, date, lfdNr, description, category,
@@ -120,7 +120,7 @@ Partial Public Class Frm01Main
                     .Rows(r1).Cells(x1).Value = IIf(Drow("tax") = 0, "", Drow("tax"))
                     .Rows(r1).Cells(x1).Style.ForeColor = If(Not IsDBNull(Drow("GeldOut")) AndAlso Drow("GeldOut") > 0, Color.Red, Color.Black)
                 End If
-                x1 = x1 + 1 : .Rows(r1).Cells(x1).Value = IIf(OUI > 0, Format(OUI, "#,##0.00") & " " & Curr, "")
+                x1 = x1 + 1 : .Rows(r1).Cells(x1).Value = IIf(MwStBetrag > 0, Format(MwStBetrag, "#,##0.00") & " " & Curr, "")
                 x1 = x1 + 1 : .Rows(r1).Cells(x1).Value = IIf(Drow("GeldIN") = 0, "", Format(Drow("GeldIN"), "##,##0.00") & " " & Curr)
                 x1 = x1 + 1
                 If IsDBNull(Drow("GeldOut")) Then
@@ -192,11 +192,11 @@ Partial Public Class Frm01Main
         Cpath()                     ' open Explorer
         ' An empty ph ends the import with nothing copied.
         If ph = "" Then Exit Sub
-        Dim DBNameMy As Double
+        Dim laengeOhneEndung As Integer
         ' Keeps all but the last three characters and then appends Cdb. For example, "Buch.xyz"
         ' (length 8) keeps "Buch." and becomes "Buch.Cdb".
-        DBNameMy = Len(SQLdbName) - 3
-        If File.Exists(OrtEigBooks & "\" & Mid(SQLdbName, 1, CInt(DBNameMy)) & "Cdb") = True Then
+        laengeOhneEndung = Len(SQLdbName) - 3
+        If File.Exists(OrtEigBooks & "\" & Mid(SQLdbName, 1, laengeOhneEndung) & "Cdb") = True Then
             msg1 = ""
             msg2 = GetCaption(idLang, "L58")
             msg3 = ""
@@ -211,7 +211,7 @@ Partial Public Class Frm01Main
         ' The test looks only at the last three characters, in any case. The copy ends in "Cdb", as
         ' the list of books wants it.
         If UCase(ph.Substring(ph.Length - 3, 3)) = "CDB" Then  ' this is a Cdb database
-            Mydatabase4 = OrtEigBooks & "\" & Mid(SQLdbName, 1, CInt(DBNameMy)) & "Cdb"
+            Mydatabase4 = OrtEigBooks & "\" & Mid(SQLdbName, 1, laengeOhneEndung) & "Cdb"
             File.Copy(ph, Mydatabase4)
         Else                         ' this is an Access MS-Database
             Call NeueSQLerstellen()
@@ -285,16 +285,15 @@ Partial Public Class Frm01Main
             Exit Sub
         End If
         If Puk = 5 Then
-            Call Vallalio()
+            Call BuecherlisteNeu()
             KeyBuchw.Enabled = True
-            KBTitel = KBTitel
             LblDB.Text = GetCaption(idLang, "db") & " = " & OrtEigBooks & "\" & AktualDB
         End If
     End Sub
     Private Sub ButLangSave_Click(sender As Object, e As EventArgs) Handles ButLangSave.Click
         GPLanguage.Visible = False
         CaptionMenu()
-        GroupBox1.Visible = True : GroupBox1.Location = New Point(CInt((a - GroupBox1.Width) / 2), CInt((m - GroupBox1.Height) / 2))
+        GroupBox1.Visible = True : GroupBox1.Location = New Point(CInt((InnenBreite - GroupBox1.Width) / 2), CInt((InnenHoehe - GroupBox1.Height) / 2))
         CaptionMenu()
         MenuFlags()
     End Sub
@@ -316,7 +315,7 @@ Partial Public Class Frm01Main
         ResizeMich()
         TbName1.Focus()
     End Sub
-    Private Sub CmdWeiter2_Click_1(sender As Object, e As EventArgs) Handles CmdWeiter2.Click
+    Private Sub CmdWeiter2_Click(sender As Object, e As EventArgs) Handles CmdWeiter2.Click
         ' All six fields are required. Focus goes to the first empty one and nothing is stored
         ' until all are filled.
         If TbName1.Text = "" Then TbName1.Focus() : Exit Sub
@@ -339,27 +338,27 @@ Partial Public Class Frm01Main
         CaptionMenu()
         ResizeMich()
     End Sub
-    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TbName1.KeyDown
+    Private Sub TbName1_KeyDown(sender As Object, e As KeyEventArgs) Handles TbName1.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbName2.Focus()
     End Sub
-    Private Sub TextBox2_KeyDown(sender As Object, e As KeyEventArgs) Handles TbName2.KeyDown
+    Private Sub TbName2_KeyDown(sender As Object, e As KeyEventArgs) Handles TbName2.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbMail.Focus()
     End Sub
-    Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TbMail.KeyDown
+    Private Sub TbMail_KeyDown(sender As Object, e As KeyEventArgs) Handles TbMail.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbStreet.Focus()
     End Sub
-    Private Sub TextBox4_KeyDown(sender As Object, e As KeyEventArgs) Handles TbStreet.KeyDown
+    Private Sub TbStreet_KeyDown(sender As Object, e As KeyEventArgs) Handles TbStreet.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbORT.Focus()
     End Sub
-    Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs) Handles TbORT.KeyDown
+    Private Sub TbORT_KeyDown(sender As Object, e As KeyEventArgs) Handles TbORT.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : TbPLZ.Focus()
     End Sub
-    Private Sub TextBox6_KeyDown(sender As Object, e As KeyEventArgs) Handles TbPLZ.KeyDown
+    Private Sub TbPLZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TbPLZ.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True : CmdWeiter2.Focus()
     End Sub

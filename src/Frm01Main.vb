@@ -11,13 +11,11 @@ Partial Public Class Frm01Main
     ''' remembers that folder in the book.
     ''' </summary>
     Private Sub KeyBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyBackup.Click
-        Dim fnn As Integer
         Dim fn As String
         Dim fnP As String
-        fnn = Len(AktualDB)
         ' Drops the last four characters of the file name, e.g. "Cash.abc" gives "Cash". A name
         ' shorter than four characters makes Mid throw.
-        fn = Mid(AktualDB, 1, fnn - 4)
+        fn = Mid(AktualDB, 1, Len(AktualDB) - 4)
         ' SearchFolderBackup leaves ph empty when no folder is chosen, so it is cleared first to
         ' tell a cancel from a choice.
         ph = ""
@@ -44,8 +42,7 @@ Partial Public Class Frm01Main
             ' new folder, but File.Copy does not overwrite, so a second backup within the same
             ' second throws.
             fnP = ph + "\" + fn + " " + Format(Now(), "yyyy-MM-dd HH.mm.ss") + "\"
-            Dim directoryPath As String = fnP
-            Directory.CreateDirectory(directoryPath)
+            Directory.CreateDirectory(fnP)
             File.Copy(Mydatabase1, fnP + AktualDB)
             msg1 = GetCaption(idLang, "Backup2")
             msg2 = ""
@@ -107,8 +104,7 @@ Partial Public Class Frm01Main
 
         Try
             'Aktuelle Kassenbuch Version der Website aus WebBrowser1 lesen
-            Dim Lnes As String = WebBrowser1.Document.Body.InnerText
-            newVersion = RTrim(Lnes)
+            newVersion = RTrim(WebBrowser1.Document.Body.InnerText)
         Catch ex As Exception
         End Try
         ' An empty or unset version disables the update item.
@@ -129,7 +125,7 @@ Partial Public Class Frm01Main
         End If
     End Sub
 
-    Private Sub KeyHelp_Click_1(sender As Object, e As EventArgs) Handles KeyHelp.Click
+    Private Sub KeyHelp_Click(sender As Object, e As EventArgs) Handles KeyHelp.Click
         System.Diagnostics.Process.Start(MyHelpFile)
     End Sub
 
@@ -173,7 +169,7 @@ Partial Public Class Frm01Main
         System.Diagnostics.Process.Start(httpBef)
     End Sub
 
-    Private Sub KeyBuchw_Click_1(sender As Object, e As EventArgs) Handles KeyBuchw.Click
+    Private Sub KeyBuchw_Click(sender As Object, e As EventArgs) Handles KeyBuchw.Click
         ' Toggles the second grid, which is only shown when it has rows.
         If g2.Visible = False And g2.RowCount > 0 Then
             CheckFCP()
@@ -257,30 +253,30 @@ Partial Public Class Frm01Main
                 ' Takes 21 pixels off the usable width while the grid's second child control is
                 ' visible.
                 If .Controls.Item(1).Visible = True Then
-                    Me.f = .Width - 21
+                    Me.GridBreite = .Width - 21
                 Else
-                    Me.f = .Width
+                    Me.GridBreite = .Width
                 End If
                 Dim aj As Integer = 0
                 ' Column widths are saved as percentages of the usable grid width. The ID column
                 ' is not saved.
-                SpaM1 = .Columns(1).Width / Me.f * 100
+                SpaM1 = .Columns(1).Width / Me.GridBreite * 100
                 aj = aj + SpaM1
-                SpaM2 = .Columns(2).Width / Me.f * 100
+                SpaM2 = .Columns(2).Width / Me.GridBreite * 100
                 aj = aj + SpaM2
-                SpaM3 = .Columns(3).Width / Me.f * 100
+                SpaM3 = .Columns(3).Width / Me.GridBreite * 100
                 aj = aj + SpaM3
-                SpaM4 = .Columns(4).Width / Me.f * 100
+                SpaM4 = .Columns(4).Width / Me.GridBreite * 100
                 aj = aj + SpaM4
-                SpaM5 = .Columns(5).Width / Me.f * 100
+                SpaM5 = .Columns(5).Width / Me.GridBreite * 100
                 aj = aj + SpaM5
-                SpaM6 = .Columns(6).Width / Me.f * 100
+                SpaM6 = .Columns(6).Width / Me.GridBreite * 100
                 aj = aj + SpaM6
-                SpaM7 = .Columns(7).Width / Me.f * 100
+                SpaM7 = .Columns(7).Width / Me.GridBreite * 100
                 aj = aj + SpaM7
-                SpaM8 = .Columns(8).Width / Me.f * 100
+                SpaM8 = .Columns(8).Width / Me.GridBreite * 100
                 aj = aj + SpaM8
-                SpaM9 = .Columns(9).Width / Me.f * 100
+                SpaM9 = .Columns(9).Width / Me.GridBreite * 100
                 aj = aj + SpaM9
                 ' Any rounding shortfall goes to column 3, e.g. percentages summing to 97 add 3 to
                 ' it.
@@ -533,37 +529,37 @@ Partial Public Class Frm01Main
     ''' shares (SpaM1 to SpaM9, in percent) of its usable width, as VorSchliessen measures them.
     ''' </summary>
     Public Sub ResizeMich()
-        a = ClientSize.Width
-        m = ClientSize.Height
+        InnenBreite = ClientSize.Width
+        InnenHoehe = ClientSize.Height
         If g2.Visible Then
             ' The book list takes three fifths of the width and the height of its rows.
-            g2.Width = CInt(a * 0.6)
-            g2.Height = Math.Min(m - 40, g2.ColumnHeadersHeight + g2.RowCount * g2.RowTemplate.Height + 4)
+            g2.Width = CInt(InnenBreite * 0.6)
+            g2.Height = Math.Min(InnenHoehe - 40, g2.ColumnHeadersHeight + g2.RowCount * g2.RowTemplate.Height + 4)
             g2.Columns(1).Width = CInt(g2.Width * 0.35)
             g2.Columns(2).Width = CInt(g2.Width * 0.4)
             g2.Columns(3).Width = g2.Width - g2.Columns(1).Width - g2.Columns(2).Width - 4
         End If
         For Each gb As Control In New Control() {GPLanguage, GroupBox1, GroupBox2, GroupBox4, g2}
-            If gb.Visible Then gb.Location = New Point(CInt((a - gb.Width) / 2), CInt((m - gb.Height) / 2))
+            If gb.Visible Then gb.Location = New Point(CInt((InnenBreite - gb.Width) / 2), CInt((InnenHoehe - gb.Height) / 2))
         Next
         If G1.Visible = False Then Exit Sub
         With G1
             ' The ID column only serves the code; it takes no share.
             .Columns(0).Visible = False
             If .Controls.Item(1).Visible = True Then
-                Me.f = .Width - 21
+                Me.GridBreite = .Width - 21
             Else
-                Me.f = .Width
+                Me.GridBreite = .Width
             End If
-            .Columns(1).Width = Math.Max(5, CInt(Me.f * SpaM1 / 100))
-            .Columns(2).Width = Math.Max(5, CInt(Me.f * SpaM2 / 100))
-            .Columns(3).Width = Math.Max(5, CInt(Me.f * SpaM3 / 100))
-            .Columns(4).Width = Math.Max(5, CInt(Me.f * SpaM4 / 100))
-            .Columns(5).Width = Math.Max(5, CInt(Me.f * SpaM5 / 100))
-            .Columns(6).Width = Math.Max(5, CInt(Me.f * SpaM6 / 100))
-            .Columns(7).Width = Math.Max(5, CInt(Me.f * SpaM7 / 100))
-            .Columns(8).Width = Math.Max(5, CInt(Me.f * SpaM8 / 100))
-            .Columns(9).Width = Math.Max(5, CInt(Me.f * SpaM9 / 100))
+            .Columns(1).Width = Math.Max(5, CInt(Me.GridBreite * SpaM1 / 100))
+            .Columns(2).Width = Math.Max(5, CInt(Me.GridBreite * SpaM2 / 100))
+            .Columns(3).Width = Math.Max(5, CInt(Me.GridBreite * SpaM3 / 100))
+            .Columns(4).Width = Math.Max(5, CInt(Me.GridBreite * SpaM4 / 100))
+            .Columns(5).Width = Math.Max(5, CInt(Me.GridBreite * SpaM5 / 100))
+            .Columns(6).Width = Math.Max(5, CInt(Me.GridBreite * SpaM6 / 100))
+            .Columns(7).Width = Math.Max(5, CInt(Me.GridBreite * SpaM7 / 100))
+            .Columns(8).Width = Math.Max(5, CInt(Me.GridBreite * SpaM8 / 100))
+            .Columns(9).Width = Math.Max(5, CInt(Me.GridBreite * SpaM9 / 100))
         End With
     End Sub
 
@@ -587,7 +583,7 @@ Partial Public Class Frm01Main
     ''' <summary>
     ''' Called after an import with Puk 5: the list of books takes the imported book in.
     ''' </summary>
-    Public Sub Vallalio()
+    Public Sub BuecherlisteNeu()
         FillG2()
         CheckIst()
     End Sub
