@@ -25,7 +25,7 @@ Partial Class Frm04DBrenameDelete
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.ButEnd = New System.Windows.Forms.Button()
         Me.ButDelete = New System.Windows.Forms.Button()
-        Me.ButCamcel = New System.Windows.Forms.Button()
+        Me.ButCancel = New System.Windows.Forms.Button()
         Me.ButSave = New System.Windows.Forms.Button()
         Me.ButEdit = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -61,15 +61,15 @@ Partial Class Frm04DBrenameDelete
         Me.ButDelete.Text = "ButDelete"
         Me.ButDelete.UseVisualStyleBackColor = True
         '
-        'ButCamcel
+        'ButCancel
         '
-        Me.ButCamcel.Location = New System.Drawing.Point(278, 149)
-        Me.ButCamcel.Name = "ButCamcel"
-        Me.ButCamcel.Size = New System.Drawing.Size(110, 35)
-        Me.ButCamcel.TabIndex = 4
-        Me.ButCamcel.Tag = "b004"
-        Me.ButCamcel.Text = "ButCamcel"
-        Me.ButCamcel.UseVisualStyleBackColor = True
+        Me.ButCancel.Location = New System.Drawing.Point(278, 149)
+        Me.ButCancel.Name = "ButCancel"
+        Me.ButCancel.Size = New System.Drawing.Size(110, 35)
+        Me.ButCancel.TabIndex = 4
+        Me.ButCancel.Tag = "b004"
+        Me.ButCancel.Text = "ButCancel"
+        Me.ButCancel.UseVisualStyleBackColor = True
         '
         'ButSave
         '
@@ -119,7 +119,7 @@ Partial Class Frm04DBrenameDelete
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.ButEdit)
         Me.Controls.Add(Me.ButSave)
-        Me.Controls.Add(Me.ButCamcel)
+        Me.Controls.Add(Me.ButCancel)
         Me.Controls.Add(Me.ButDelete)
         Me.Controls.Add(Me.ButEnd)
         Me.Controls.Add(Me.TextBox1)
@@ -133,7 +133,7 @@ Partial Class Frm04DBrenameDelete
     Friend WithEvents TextBox1 As TextBox
     Friend WithEvents ButEnd As Button
     Friend WithEvents ButDelete As Button
-    Friend WithEvents ButCamcel As Button
+    Friend WithEvents ButCancel As Button
     Friend WithEvents ButSave As Button
     Friend WithEvents ButEdit As Button
     Friend WithEvents Label1 As Label

@@ -128,7 +128,7 @@ Public Class Frm04DBrenameDelete
         GeloeschteDB = True
         Frm01Main.FensterNeuAufbauen()
     End Sub
-    Private Sub ButCamcel_Click(sender As Object, e As EventArgs) Handles ButCamcel.Click
+    Private Sub ButCancel_Click(sender As Object, e As EventArgs) Handles ButCancel.Click
         OrigName = ""
         TextBox1.Text = ""
         TextBox1.Enabled = False
