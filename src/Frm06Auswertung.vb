@@ -1,11 +1,8 @@
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' Statistics window. Grid 1 lists totals per group, Grid 2 lists the single entries of one group,
 ''' both in the same DataGridView.
 ''' </summary>
 Public Class Frm06Auswertung
-    Public colorBlendDGV As New ColorBlend()
     Public SumOut As Double
     Public SumIN As Double
     Public Grid As Double 'Which Grid is open?
@@ -111,41 +108,36 @@ Public Class Frm06Auswertung
 
     Public Sub SetDGV1()
         Dim dRow As DataRow
-        Dim RowCount As Integer
+        Dim Spalte As Integer
         Dim i As Integer
         Dim Pr As Double
         Dim prstr As String
         Grid = 1
-        Dim cel2 As String
+        Dim KopfText As String
 
         ' BETWEEN includes both end dates and compares the values in the form GetGlobalDate
         ' returns.
         Dstart = GetGlobalDate(DTPstart.Value)
         Dend = GetGlobalDate(DTPend.Value)
         If FieldGroup = "cb2.Categorie" Then
-            cel2 = GetCaption(idLang, "54")
+            KopfText = GetCaption(idLang, "54")
         Else
-            cel2 = GetCaption(idLang, "41")
+            KopfText = GetCaption(idLang, "41")
         End If
 
         With DGV1
             .ClearSelection()
-            Dim cel1 As String = GetCaption(idLang, "G25")
-            Dim cel3 As String = GetCaption(idLang, "R19")
-            Dim cel5 As String = GetCaption(idLang, "Lagin")
-            Dim cel6 As String = GetCaption(idLang, "44")
-
-            .Columns(0).HeaderText = cel1
+            .Columns(0).HeaderText = GetCaption(idLang, "G25")
             .Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             .Columns(1).HeaderText = ""
             .Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Columns(2).HeaderText = cel2
+            .Columns(2).HeaderText = KopfText
             .Columns(3).HeaderText = "%"
             .Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns(4).HeaderText = cel3
-            .Columns(5).HeaderText = cel5
+            .Columns(4).HeaderText = GetCaption(idLang, "R19")
+            .Columns(5).HeaderText = GetCaption(idLang, "Lagin")
             .Columns(5).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns(6).HeaderText = cel6
+            .Columns(6).HeaderText = GetCaption(idLang, "44")
             .Columns(6).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         End With
 
@@ -170,7 +162,7 @@ Public Class Frm06Auswertung
         Frm01Main.ProgressBar1.Visible = True
 
         DGV1.Rows.Clear()
-        RowCount = -1
+        Spalte = -1
         With DGV1
             For id As Integer = 0 To sqDT.Rows.Count - 1
                 ' Rows must exist before Rows(id) is written. With no result rows the loop never
@@ -201,26 +193,26 @@ Public Class Frm06Auswertung
                 For i = 1 To Pr
                     prstr = prstr & "|"
                 Next
-                ' RowCount is a column index despite its name. It is reset to -1 after each row,
-                ' so the write order must match columns 0 to 6.
-                RowCount = RowCount + 1
-                .Rows(id).Cells(RowCount).Value = dRow("CountOftext")
-                RowCount = RowCount + 1
-                .Rows(id).Cells(RowCount).Value = "x"
-                RowCount = RowCount + 1
-                .Rows(id).Cells(RowCount).Value = dRow("text")
-                RowCount = RowCount + 1
+                ' Spalte is the column index. It is reset to -1 after each row, so the write order
+                ' must match columns 0 to 6.
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = dRow("CountOftext")
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = "x"
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = dRow("text")
+                Spalte = Spalte + 1
                 ' Zero amounts and zero percentages show as blank cells rather than 0.
-                .Rows(id).Cells(RowCount).Value = IIf(Pr = 0, "", Format(Pr, "0.00"))
-                RowCount = RowCount + 1
-                .Rows(id).Cells(RowCount).Value = prstr
+                .Rows(id).Cells(Spalte).Value = IIf(Pr = 0, "", Format(Pr, "0.00"))
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = prstr
                 ' The bar is red when expenses exceed income, otherwise green.
-                .Rows(id).Cells(RowCount).Style.ForeColor = IIf(dRow("SumOfout") > dRow("SumOfin"), Color.DarkRed, Color.DarkGreen)
-                RowCount = RowCount + 1
-                .Rows(id).Cells(RowCount).Value = IIf(dRow("SumOfin") = 0, "", Format(dRow("SumOfin"), "#,##0.00 " + Curr))
-                RowCount = RowCount + 1
-                .Rows(id).Cells(RowCount).Value = IIf(dRow("SumOfout") = 0, "", Format(dRow("SumOfout"), "#,##0.00 " + Curr))
-                RowCount = -1
+                .Rows(id).Cells(Spalte).Style.ForeColor = IIf(dRow("SumOfout") > dRow("SumOfin"), Color.DarkRed, Color.DarkGreen)
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = IIf(dRow("SumOfin") = 0, "", Format(dRow("SumOfin"), "#,##0.00 " + Curr))
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = IIf(dRow("SumOfout") = 0, "", Format(dRow("SumOfout"), "#,##0.00 " + Curr))
+                Spalte = -1
                 Frm01Main.ProgressBar1.Value = Frm01Main.ProgressBar1.Value + 1
             Next
         End With
@@ -238,13 +230,13 @@ Public Class Frm06Auswertung
     End Sub
 
     Public Sub ResizeCol()
-        Dim Size As Integer
+        Dim Breite As Integer
         ' Item(1) of a DataGridView's controls is its vertical scrollbar. Its width is taken off
         ' so the columns fit without a horizontal scrollbar.
         If DGV1.Controls.Item(1).Visible = True Then
-            Size = DGV1.Width - 21 'Standard scrollbar - width
+            Breite = DGV1.Width - 21 'Standard scrollbar - width
         Else
-            Size = DGV1.Width
+            Breite = DGV1.Width
         End If
 
         If Grid = 1 Then
@@ -253,13 +245,13 @@ Public Class Frm06Auswertung
                 ' These percentages add up to 97, leaving room for the visible row headers.
                 ' Example: width 995 with scrollbar gives 974, so column 2 gets 30 * 974 / 100,
                 ' rounded to 292.
-                .Columns(0).Width = 6 * Size / 100
-                .Columns(1).Width = 3 * Size / 100
-                .Columns(2).Width = 30 * Size / 100
-                .Columns(3).Width = 5 * Size / 100
-                .Columns(4).Width = 29 * Size / 100
-                .Columns(5).Width = 12 * Size / 100
-                .Columns(6).Width = 12 * Size / 100
+                .Columns(0).Width = 6 * Breite / 100
+                .Columns(1).Width = 3 * Breite / 100
+                .Columns(2).Width = 30 * Breite / 100
+                .Columns(3).Width = 5 * Breite / 100
+                .Columns(4).Width = 29 * Breite / 100
+                .Columns(5).Width = 12 * Breite / 100
+                .Columns(6).Width = 12 * Breite / 100
                 ' Marking selected Row and the Row-Header-cell Not the whole row
                 .RowHeadersDefaultCellStyle.BackColor = Color.Cyan
             End With
@@ -268,13 +260,13 @@ Public Class Frm06Auswertung
             With DGV1
                 .RowHeadersVisible = False
                 ' These add up to 100 because row headers are hidden in the detail view.
-                .Columns(0).Width = 10 * Size / 100
-                .Columns(1).Width = 7 * Size / 100
-                .Columns(2).Width = 27 * Size / 100
-                .Columns(3).Width = 5 * Size / 100
-                .Columns(4).Width = 29 * Size / 100
-                .Columns(5).Width = 11 * Size / 100
-                .Columns(6).Width = 11 * Size / 100
+                .Columns(0).Width = 10 * Breite / 100
+                .Columns(1).Width = 7 * Breite / 100
+                .Columns(2).Width = 27 * Breite / 100
+                .Columns(3).Width = 5 * Breite / 100
+                .Columns(4).Width = 29 * Breite / 100
+                .Columns(5).Width = 11 * Breite / 100
+                .Columns(6).Width = 11 * Breite / 100
 
             End With
         End If
@@ -283,11 +275,9 @@ Public Class Frm06Auswertung
     Private Sub DGV1_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV1.RowHeaderMouseClick
         If e.RowIndex >= 0 Then
 
-            Dim sgoz As Object
             ' Column 2 holds the group value. It becomes the @such filter for the detail view and
             ' its totals.
-            sgoz = DGV1.Rows(e.RowIndex).Cells(2).Value
-            SuchTxt = CStr(sgoz)
+            SuchTxt = CStr(DGV1.Rows(e.RowIndex).Cells(2).Value)
             PictureBox1.Visible = False
             LblText.Text = GetCaption(idLang, "F11") & "  " & SuchTxt
             SetDGV2()
@@ -329,40 +319,34 @@ Public Class Frm06Auswertung
         Dim Pr As Double
         Dim prstr As String
         Grid = 2
-        Dim Xz As String
-        Dim cel2 As String
+        Dim Datum As String
+        Dim KopfText As String
 
         Dstart = GetGlobalDate(DTPstart.Value)
         Dend = GetGlobalDate(DTPend.Value)
         ' Headers are swapped against SetDGV1 because the detail rows show FieldGroup2, the field
         ' not grouped by.
         If FieldGroup = "cb2.Categorie" Then
-            cel2 = GetCaption(idLang, "41")
+            KopfText = GetCaption(idLang, "41")
         Else
-            cel2 = GetCaption(idLang, "54")
+            KopfText = GetCaption(idLang, "54")
         End If
 
         With DGV1
             ' Hidden while filling so the grid does not repaint for each row.
             .Visible = False
             .ClearSelection()
-            Dim cel1 As String = GetCaption(idLang, "l119")
-            Dim cel2B As String = GetCaption(idLang, "40")
-            Dim cel3 As String = GetCaption(idLang, "R19")
-            Dim cel5 As String = GetCaption(idLang, "Lagin")
-            Dim cel6 As String = GetCaption(idLang, "44")
-
-            .Columns(0).HeaderText = cel1
+            .Columns(0).HeaderText = GetCaption(idLang, "l119")
             .Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Columns(1).HeaderText = cel2B
+            .Columns(1).HeaderText = GetCaption(idLang, "40")
             .Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Columns(2).HeaderText = cel2
+            .Columns(2).HeaderText = KopfText
             .Columns(3).HeaderText = "%"
             .Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns(4).HeaderText = cel3
-            .Columns(5).HeaderText = cel5
+            .Columns(4).HeaderText = GetCaption(idLang, "R19")
+            .Columns(5).HeaderText = GetCaption(idLang, "Lagin")
             .Columns(5).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns(6).HeaderText = cel6
+            .Columns(6).HeaderText = GetCaption(idLang, "44")
             .Columns(6).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         End With
 
@@ -383,8 +367,8 @@ Public Class Frm06Auswertung
         sqDT = sqDS.Tables("Ausw2")
 
         DGV1.Rows.Clear()
-        Dim xRowCount As Integer
-        xRowCount = -1
+        Dim Spalte As Integer
+        Spalte = -1
         With DGV1
             For id As Integer = 0 To sqDT.Rows.Count - 1
                 .RowCount = sqDT.Rows.Count
@@ -406,24 +390,24 @@ Public Class Frm06Auswertung
                 For i = 1 To Pr
                     prstr = prstr & "|"
                 Next
-                xRowCount = xRowCount + 1
+                Spalte = Spalte + 1
                 ' DatumB is stored as a string and is converted for display.
-                Xz = StringToDate(dRow("DatumB"))
-                .Rows(id).Cells(xRowCount).Value = Xz
-                xRowCount = xRowCount + 1
-                .Rows(id).Cells(xRowCount).Value = dRow("lfdNr")
-                xRowCount = xRowCount + 1
-                .Rows(id).Cells(xRowCount).Value = dRow("text")
-                xRowCount = xRowCount + 1
-                .Rows(id).Cells(xRowCount).Value = IIf(Pr = 0, "", Format(Pr, "0.00"))
-                xRowCount = xRowCount + 1
-                .Rows(id).Cells(xRowCount).Value = prstr
-                .Rows(id).Cells(xRowCount).Style.ForeColor = IIf(dRow("GeldOut") > dRow("GeldIN"), Color.DarkRed, Color.DarkGreen)
-                xRowCount = xRowCount + 1
-                .Rows(id).Cells(xRowCount).Value = IIf(dRow("GeldIN") = 0, "", Format(dRow("GeldIN"), "#,##0.00 " + Curr))
-                xRowCount = xRowCount + 1
-                .Rows(id).Cells(xRowCount).Value = IIf(dRow("GeldOut") = 0, "", Format(dRow("GeldOut"), "#,##0.00 " + Curr))
-                xRowCount = -1
+                Datum = StringToDate(dRow("DatumB"))
+                .Rows(id).Cells(Spalte).Value = Datum
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = dRow("lfdNr")
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = dRow("text")
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = IIf(Pr = 0, "", Format(Pr, "0.00"))
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = prstr
+                .Rows(id).Cells(Spalte).Style.ForeColor = IIf(dRow("GeldOut") > dRow("GeldIN"), Color.DarkRed, Color.DarkGreen)
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = IIf(dRow("GeldIN") = 0, "", Format(dRow("GeldIN"), "#,##0.00 " + Curr))
+                Spalte = Spalte + 1
+                .Rows(id).Cells(Spalte).Value = IIf(dRow("GeldOut") = 0, "", Format(dRow("GeldOut"), "#,##0.00 " + Curr))
+                Spalte = -1
             Next
         End With
         DGV1.Visible = True
