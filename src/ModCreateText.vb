@@ -1,13 +1,11 @@
 Module ModCreateText
-    Private objDateiMacher As System.IO.StreamWriter
     Public Function CreatedNewText(ByVal sDestDBPath As String) As Boolean
-        Dim createText As Boolean = False
-        Dim tmpMWST As Double
-        Dim sTmp1 As String, sFromD As String, sUntilD As String
-        Dim sLFDnr As String, sliesb As String, sEsName As String, sTmp2 As String, sTmp3 As String, sPos As String
-        Dim sMwStS As String: Dim sTMPmwST As Double, sBrut As String
-        Dim sDS1 As String, sDS2 As String
-        Dim tmpPos As Double, StringsMenge As Integer, iCounter As Integer
+        Dim dSteuersatz As Double
+        Dim sBeschreibung As String, sFromD As String, sUntilD As String
+        Dim sZeilenNr As String, sDatum As String, sLfdNr As String, sKategorie As String, sFestDatum As String, sSaldo As String
+        Dim sSteuersatz As String: Dim dSteuerBetrag As Double, sSteuerBetrag As String
+        Dim sEin As String, sAus As String
+        Dim dSaldo As Double, ZeilenZahl As Integer
 
         sFromD = GetGlobalDate(Frm05Export.TxtStart.Text)
         sUntilD = GetGlobalDate(Frm05Export.TxtEnd.Text)
@@ -31,8 +29,8 @@ Module ModCreateText
         objDateiMacher.WriteLine("#;" & GetCaption(idLang, "l119") & ";" & GetCaption(idLang, "40") & ";" & GetCaption(idLang, "41") & ";" & GetCaption(idLang, "54") & ";%;" & Feld(MWStBez) & ";" & GetCaption(idLang, "Lagin") & ";" & GetCaption(idLang, "44") & ";" & GetCaption(idLang, "45") & ";" & GetCaption(idLang, "DBlock"))
 
         ' The balance starts at zero, so it sums only entries inside the chosen range.
-        tmpPos = 0
-        StringsMenge = 0 : iCounter = 0
+        dSaldo = 0
+        ZeilenZahl = 0
         sqDT = sqDS.Tables("Txt")
         Frm01Main.ProgressBar1.Minimum = 0
         Frm01Main.ProgressBar1.Maximum = sqDT.Rows.Count + 1
@@ -40,46 +38,45 @@ Module ModCreateText
         For I As Integer = 0 To sqDT.Rows.Count - 1
             sqRow = sqDT.Rows(I)
 
-            StringsMenge += 1
-            Frm01Main.ProgressBar1.Value = StringsMenge
+            ZeilenZahl += 1
+            Frm01Main.ProgressBar1.Value = ZeilenZahl
 
             ' The first column numbers lines in export order, not by the stored lfdNr.
-            sLFDnr = StringsMenge
-            sliesb = CType(StringToDate(CType(sqRow("DatumB"), String)), String)
-            sEsName = CType(sqRow("lfdNr"), String)
-            sTmp1 = CType(sqRow("Beschreibung"), String)
-            sTmp2 = CType(sqRow("Categorie"), String)
+            sZeilenNr = ZeilenZahl
+            sDatum = StringToDate(sqRow("DatumB"))
+            sLfdNr = sqRow("lfdNr")
+            sBeschreibung = sqRow("Beschreibung")
+            sKategorie = sqRow("Categorie")
             ' Reset per row so one row's tax never carries into the next.
-            tmpMWST = 0 : sTMPmwST = 0
-            tmpMWST = CDbl(IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)) : sMwStS = CType(tmpMWST, String)
+            dSteuersatz = 0 : dSteuerBetrag = 0
+            dSteuersatz = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0) : sSteuersatz = dSteuersatz
             ' Money in wins when both columns are positive; a row with neither leaves the balance
             ' unchanged.
             If sqRow("GeldIN") > 0 Then
-                If tmpMWST > 0 Then
+                If dSteuersatz > 0 Then
                     ' Tax contained in a gross amount: 119 at 19% gives 119 / 119 * 19 = 19.00.
-                    sTMPmwST = ((sqRow("GeldIN") / (100 + sqRow("tax"))) * sqRow("tax"))
+                    dSteuerBetrag = ((sqRow("GeldIN") / (100 + sqRow("tax"))) * sqRow("tax"))
                 End If
-                tmpPos = tmpPos + sqRow("GeldIN")
+                dSaldo = dSaldo + sqRow("GeldIN")
             ElseIf sqRow("GeldOut") > 0 Then
-                If tmpMWST > 0 Then
-                    sTMPmwST = ((sqRow("GeldOut") / (100 + sqRow("tax"))) * sqRow("tax"))
+                If dSteuersatz > 0 Then
+                    dSteuerBetrag = ((sqRow("GeldOut") / (100 + sqRow("tax"))) * sqRow("tax"))
                 End If
-                tmpPos = tmpPos - sqRow("GeldOut")
+                dSaldo = dSaldo - sqRow("GeldOut")
             End If
-            sBrut = Format(sTMPmwST, "#0.00")
-            sDS1 = Format((sqRow("GeldIn")), "#0.00")
-            sDS2 = Format((sqRow("GeldOut")), "#0.00")
-            sPos = Format(tmpPos, "#0.00")
+            sSteuerBetrag = Format(dSteuerBetrag, "#0.00")
+            sEin = Format(sqRow("GeldIn"), "#0.00")
+            sAus = Format(sqRow("GeldOut"), "#0.00")
+            sSaldo = Format(dSaldo, "#0.00")
             ' A missing cdb1 value is written as "0".
-            sTmp3 = CType(IIf(Not IsDBNull(sqRow("cdb1")), sqRow("cdb1"), "0"), String)
-            objDateiMacher.WriteLine(sLFDnr & ";" & sliesb & ";" & Feld(sEsName) & ";" & Feld(sTmp1) & ";" & Feld(sTmp2) & ";" & sMwStS & ";" & sBrut & ";" & sDS1 & ";" & sDS2 & ";" & sPos & ";" & sTmp3)
+            sFestDatum = IIf(Not IsDBNull(sqRow("cdb1")), sqRow("cdb1"), "0")
+            objDateiMacher.WriteLine(sZeilenNr & ";" & sDatum & ";" & Feld(sLfdNr) & ";" & Feld(sBeschreibung) & ";" & Feld(sKategorie) & ";" & sSteuersatz & ";" & sSteuerBetrag & ";" & sEin & ";" & sAus & ";" & sSaldo & ";" & sFestDatum)
         Next
         objDateiMacher.Close()
-        createText = True
 
         Frm01Main.ProgressBar1.Visible = False
 
-        Return createText
+        Return True
     End Function
 
     ''' <summary>
