@@ -36,7 +36,7 @@ Public Class Frm00Print
     Dim DblSumDiff As Double
 
     Private Sub Frm00Print_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = modFunctions.GetCaption(idLang, "38") ' "Drucken"
+        Me.Text = ModFunctions.GetCaption(idLang, "38") ' "Drucken"
         ' Only "Report01" loads data. Any other value shows the viewer with no report set.
         If PrintWas = "Report01" Then
             Report01()
@@ -64,9 +64,9 @@ Public Class Frm00Print
         'Parameter ausfüllen und mit der Reporteigenschaft verbinden
         Pname1 = New ReportParameter("parmName1", Name1 & vbNewLine & Name2 & vbNewLine & Street & vbNewLine & PLZ & " " & Ort)
         Ptitel = New ReportParameter("parmTitel", Booktitel)
-        Pvonbis = New ReportParameter("parmVonBis", GetCaption(idLang, "l136") & ": " & CType(Frm00aPrintauswahl.DTPstart.Value, Date) & "  " & GetCaption(idLang, "to") & ": " & CType(Frm00aPrintauswahl.DTPend.Value, Date)) ' Gültigkeit Bericht Von  bis
+        Pvonbis = New ReportParameter("parmVonBis", GetCaption(idLang, "l136") & ": " & Frm00aPrintauswahl.DTPstart.Value & "  " & GetCaption(idLang, "to") & ": " & Frm00aPrintauswahl.DTPend.Value) ' Gültigkeit Bericht Von  bis
         ' "d" prints the short date pattern of the current culture.
-        PrepDat = New ReportParameter("parmReportDate", CDate(CType(Frm00aPrintauswahl.DTPprintdate.Value, Date)).ToString("d")) 'aufbereitungsdatum
+        PrepDat = New ReportParameter("parmReportDate", Frm00aPrintauswahl.DTPprintdate.Value.ToString("d")) 'aufbereitungsdatum
         U_Datum = New ReportParameter("U_Datum", GetCaption(idLang, "l119"))
         U_Beschreibung = New ReportParameter("U_Beschreibung", GetCaption(idLang, "41"))
         U_Kategorie = New ReportParameter("U_Kategorie", GetCaption(idLang, "54"))
@@ -75,7 +75,7 @@ Public Class Frm00Print
         Dim dummyTxt As String
         ' When the opening balance is 0, both the caption and the amount get a single space, so
         ' that line stays blank in the report.
-        dummyTxt = CStr(IIf(A_Bestand <> 0, GetCaption(idLang, "R30") & " " & CStr((DatEnde)), " "))
+        dummyTxt = CStr(IIf(A_Bestand <> 0, GetCaption(idLang, "R30") & " " & CStr(DatEnde), " "))
         prmTxtAnfBest = New ReportParameter("prmTxtAnfBest", dummyTxt) 'Anzeige Anfangsbestand
         dummyTxt = CStr(IIf(A_Bestand <> 0, Format(A_Bestand, "#,##0.00 ") & Curr, " "))
         prmBetrAnfBest = New ReportParameter("prmBetrAnfBest", dummyTxt) 'Anzeige Anfangsbestand

@@ -1,7 +1,4 @@
 #Disable Warning BC42105 ' Die Funktion setzt nicht auf allen Codepfaden einen Wert zurück.
-#Disable Warning BC42105 ' Die Funktion setzt nicht auf allen Codepfaden einen Wert zurück.
-#Disable Warning BC42105 ' Die Funktion setzt nicht auf allen Codepfaden einen Wert zurück.
-#Disable Warning BC42105 ' Die Funktion setzt nicht auf allen Codepfaden einen Wert zurück.
 Imports System.Data.OleDb
 Imports System.Data.SQLite
 
@@ -52,16 +49,16 @@ Module ModCreateAccessDB
             'sCat
             .Columns.Append(GetCaption(idLang, "54"), ADOX.DataTypeEnum.adVarWChar, 100)
             .Columns(GetCaption(idLang, "54")).Properties("Nullable").Value = True
-            'dblTax2
+            'sTax
             .Columns.Append("%", ADOX.DataTypeEnum.adDouble, 0)
             .Columns("%").Properties("Nullable").Value = True
             'sTaxPrice
             .Columns.Append(GetCaption(idLang, "F5"), ADOX.DataTypeEnum.adDouble, 0)
             .Columns(GetCaption(idLang, "F5")).Properties("Nullable").Value = True
-            'daktin
+            'sGeldIn
             .Columns.Append(GetCaption(idLang, "Lagin"), ADOX.DataTypeEnum.adDouble, 0)
             .Columns(GetCaption(idLang, "Lagin")).Properties("Nullable").Value = True
-            'daktout
+            'sGeldOut
             .Columns.Append(GetCaption(idLang, "44"), ADOX.DataTypeEnum.adDouble, 0)
             .Columns(GetCaption(idLang, "44")).Properties("Nullable").Value = True
             'Saldo
@@ -101,25 +98,23 @@ ErrHandler:
     End Function
     Public Sub FillAccessDB()
         Dim TaxPrice As Double
-        Dim idxOrder As Integer
         Dim idIn As Integer
         Dim sDatum As String
         Dim sNUM As String
         Dim sTXT As String
         Dim sCat As String
         Dim dblTax As Double
-        Dim dblTax2 As String
-        Dim dblValue As String
+        Dim sTax As String
+        Dim sId As String
         Dim sTaxPrice As String
-        Dim daktin As String
-        Dim daktout As String
-        Dim bigKS As Double = 0.0
+        Dim sGeldIn As String
+        Dim sGeldOut As String
+        Dim dSaldo As Double = 0.0
         Dim Endsaldo As String
         Dim cdb1 As String
 
         On Error GoTo ErrHandler
 
-        idxOrder = 0
         idIn = 0
         ' On a repeated export sqDT still points at the Txt table from the last run, so clearing
         ' it keeps Fill from adding the rows twice.
@@ -139,19 +134,19 @@ ErrHandler:
 
         sqDT = sqDS.Tables("Txt")
 
-        frm01Main.ProgressBar1.Minimum = 1
+        Frm01Main.ProgressBar1.Minimum = 1
         ' idIn runs from 1 to Rows.Count, so these bounds keep Value in range; with no rows the
         ' loop never sets it.
-        frm01Main.ProgressBar1.Maximum = sqDT.Rows.Count + 1
-        frm01Main.ProgressBar1.Visible = True
+        Frm01Main.ProgressBar1.Maximum = sqDT.Rows.Count + 1
+        Frm01Main.ProgressBar1.Visible = True
 
         ' The running balance adds rows in query order (DatumB, sNUM, sTXT), so changing the sort
         ' changes every exported balance.
         For i = 0 To sqDT.Rows.Count - 1
             sqRow = sqDT.Rows.Item(i)
             idIn = idIn + 1
-            frm01Main.ProgressBar1.Value = idIn
-            dblValue = idIn
+            Frm01Main.ProgressBar1.Value = idIn
+            sId = idIn
             sDatum = StringToDate(CStr(sqRow.Item("DatumB")))
             sNUM = sqRow.Item("lfdNr")
             sTXT = sqRow.Item("Beschreibung")
@@ -160,31 +155,31 @@ ErrHandler:
             TaxPrice = 0.0
             ' A missing tax rate is exported as 0 and produces no tax amount.
             dblTax = IIf(Not IsDBNull(sqRow.Item("tax")), sqRow.Item("tax"), 0)
-            dblTax2 = CStr(dblTax)
+            sTax = CStr(dblTax)
             ' A row with GeldIN above zero counts only as income and its GeldOut is ignored; rows
             ' with neither above zero leave the balance unchanged.
             If sqRow.Item("GeldIN") > 0 Then
                 ' Einnahme
                 If dblTax > 0 Then TaxPrice = ((sqRow.Item("GeldIN") / (100 + sqRow.Item("tax"))) * sqRow.Item("tax"))
-                bigKS += sqRow.Item("GeldIN")
+                dSaldo += sqRow.Item("GeldIN")
             Else
                 If sqRow.Item("GeldOut") > 0 Then
                     ' Ausgabe 
                     If dblTax > 0 Then TaxPrice = -((sqRow.Item("GeldOut") / (100 + sqRow.Item("tax"))) * sqRow.Item("tax"))
-                    bigKS -= sqRow.Item("GeldOut")
+                    dSaldo -= sqRow.Item("GeldOut")
                 End If
             End If
             sTaxPrice = Format(TaxPrice, "#0.00")
-            daktin = Format(sqRow.Item("GeldIn"), "#0.00")
-            daktout = Format(sqRow.Item("GeldOut"), "#0.00")
-            Endsaldo = bigKS
+            sGeldIn = Format(sqRow.Item("GeldIn"), "#0.00")
+            sGeldOut = Format(sqRow.Item("GeldOut"), "#0.00")
+            Endsaldo = dSaldo
             ' A missing day block is written as "0".
             cdb1 = IIf(Not IsDBNull(sqRow.Item("cdb1")), sqRow.Item("cdb1"), 0)
-            Cmd.CommandText = "Insert Into MyData values (" & dblValue & ",'" & sDatum & "','" & Replace(sNUM, "'", "''") & "','" & Replace(sTXT, "'", "''") & "','" & Replace(sCat, "'", "''") & "','" & dblTax2 & "','" & sTaxPrice & "','" &
-                daktin & "','" & daktout & "','" & Endsaldo & "','" & Replace(cdb1, "'", "''") & "')"
+            Cmd.CommandText = "Insert Into MyData values (" & sId & ",'" & sDatum & "','" & Replace(sNUM, "'", "''") & "','" & Replace(sTXT, "'", "''") & "','" & Replace(sCat, "'", "''") & "','" & sTax & "','" & sTaxPrice & "','" &
+                sGeldIn & "','" & sGeldOut & "','" & Endsaldo & "','" & Replace(cdb1, "'", "''") & "')"
             Cmd.ExecuteNonQuery()
         Next
-        frm01Main.ProgressBar1.Visible = False
+        Frm01Main.ProgressBar1.Visible = False
         conn6.Close()
         conn6.Dispose()
 
@@ -192,7 +187,7 @@ ErrHandler:
 ErrHandler:
         If Err.Number <> 0 Then
             MsgBox("Error Creating Database." & Chr(13) & CStr(Err.Number) & Chr(13) & Err.Description)
-            frm01Main.ProgressBar1.Visible = False
+            Frm01Main.ProgressBar1.Visible = False
             conn6.Close()
             conn6.Dispose()
             Exit Sub
