@@ -23,17 +23,16 @@ Module ModCreateExcel
         On Error GoTo L0
 
 
-        Dim tax3 As Double              ' Tax
+        Dim steuersatz As Double        ' Tax rate
         Dim CellValue As Double         'Used To hold the cell value 
-        Dim netto As Double
+        Dim mwst As Double
         Dim iRow As Integer             ' Worksheet Row Number
-        Dim iLineCountDiff As Integer
         Dim sDATUMD As String ' Datum
         Dim sNUM As String              ' lfdNr
         Dim sTXT As String
         Dim sKategorie As String
         Dim dTax As Double
-        Dim dNetto As Double            ' Netto-Amount
+        Dim dMwSt As Double             ' VAT share
         Dim dGeldIn As Double
         Dim dGeldOut As Double
         Dim dBuchungsbetrag As Double
@@ -54,7 +53,6 @@ Module ModCreateExcel
 
         Dim sumBuchungsbetrag As Double
         iRow = 0
-        iLineCountDiff = 0
         sumBuchungsbetrag = 0
 
         ' On repeat calls sqDT is the "Txt" table taken from sqDS at the end of the previous fill,
@@ -107,27 +105,27 @@ Module ModCreateExcel
                 valuearray(i, 3) = sqRow("Beschreibung")
                 valuearray(i, 4) = sqRow("Categorie")
 
-                tax3 = 0
+                steuersatz = 0
 
-                netto = 0
+                mwst = 0
                 ' A null tax rate counts as 0, so no VAT share is computed.
-                tax3 = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
-                valuearray(i, 5) = tax3
+                steuersatz = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
+                valuearray(i, 5) = steuersatz
                 ' An entry with GeldIN above zero counts only as income. One with neither amount
                 ' above zero keeps a VAT share of 0 and leaves the balance unchanged.
                 If sqRow("GeldIN") > 0 Then
                     ' This is the VAT share contained in a gross amount: gross / (100 + rate) *
-                    ' rate, e.g. 119 at 19 gives 119 / 119 * 19 = 19. tax3 > 0 means the tax field
+                    ' rate, e.g. 119 at 19 gives 119 / 119 * 19 = 19. steuersatz > 0 means the tax field
                     ' is not null here.
-                    If tax3 > 0 Then netto = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
+                    If steuersatz > 0 Then mwst = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
                     sumBuchungsbetrag = sumBuchungsbetrag + sqRow("GeldIN")
                 Else
                     If sqRow("GeldOut") > 0 Then
-                        If tax3 > 0 Then netto = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
+                        If steuersatz > 0 Then mwst = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
                         sumBuchungsbetrag = sumBuchungsbetrag - sqRow("GeldOut")
                     End If
                 End If
-                valuearray(i, 6) = netto
+                valuearray(i, 6) = mwst
                 valuearray(i, 7) = sqRow("GeldIn")
 
                 valuearray(i, 8) = sqRow("GeldOut")
@@ -178,7 +176,6 @@ Module ModCreateExcel
             '*******************CopyFile********************************************
             sumBuchungsbetrag = 0
             iRow = 0
-            iLineCountDiff = 0
             '!------------------Set ProgressBar-----------------------
             Frm01Main.ProgressBar1.Minimum = 1
             Frm01Main.ProgressBar1.Maximum = sqDT.Rows.Count + 1
@@ -210,22 +207,22 @@ Module ModCreateExcel
                 sTXT = sqRow("Beschreibung")
                 sKategorie = sqRow("Categorie")
 
-                tax3 = 0
+                steuersatz = 0
 
-                netto = 0
-                tax3 = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
-                dTax = tax3
+                mwst = 0
+                steuersatz = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
+                dTax = steuersatz
 
                 If sqRow("GeldIN") > 0 Then
-                    If tax3 > 0 Then netto = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
+                    If steuersatz > 0 Then mwst = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
                     sumBuchungsbetrag = sumBuchungsbetrag + sqRow("GeldIN")
                 Else
                     If sqRow("GeldOut") > 0 Then
-                        If tax3 > 0 Then netto = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
+                        If steuersatz > 0 Then mwst = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
                         sumBuchungsbetrag = sumBuchungsbetrag - sqRow("GeldOut")
                     End If
                 End If
-                dNetto = netto
+                dMwSt = mwst
                 dGeldIn = sqRow("GeldIn")
                 dGeldOut = sqRow("GeldOut")
                 dBuchungsbetrag = sumBuchungsbetrag
@@ -236,7 +233,7 @@ Module ModCreateExcel
                 exccmd.Parameters.Clear()
                 ' Parameters are matched by position, not by name, so this order must follow the
                 ' template's columns. CStr formats the amounts with the current culture.
-                For Each oValue As Object In New Object() {CellValue, sDATUMD, sNUM, sTXT, sKategorie, CStr(dTax), CStr(dNetto), CStr(dGeldIn), CStr(dGeldOut), CStr(dBuchungsbetrag), sNotizen}
+                For Each oValue As Object In New Object() {CellValue, sDATUMD, sNUM, sTXT, sKategorie, CStr(dTax), CStr(dMwSt), CStr(dGeldIn), CStr(dGeldOut), CStr(dBuchungsbetrag), sNotizen}
                     exccmd.Parameters.AddWithValue("?", oValue)
                 Next
                 exccmd.ExecuteNonQuery()
@@ -280,17 +277,16 @@ L0:
         CreatedNewExcel1Sp = False
         On Error GoTo L0
 
-        Dim tax3 As Double              ' Tax
+        Dim steuersatz As Double        ' Tax rate
         Dim CellValue As Double         'Used To hold the cell value 
-        Dim netto As Double
+        Dim mwst As Double
         Dim iRow As Integer             ' Worksheet Row Number
-        Dim iLineCountDiff As Integer
         Dim sDATUMD As String ' Datum
         Dim sNUM As String              ' lfdNr
         Dim sTXT As String
         Dim sKategorie As String
         Dim dTax As Double
-        Dim dNetto As Double            ' Netto-Amount
+        Dim dMwSt As Double             ' VAT share
         Dim dGeldIn As Double
         Dim dBuchungsbetrag As Double
         Dim sNotizen As String
@@ -309,7 +305,6 @@ L0:
 
         Dim sumBuchungsbetrag As Double
         iRow = 0
-        iLineCountDiff = 0
         sumBuchungsbetrag = 0
 
         sqDT.Rows.Clear()
@@ -356,26 +351,26 @@ L0:
                 valuearray(i, 3) = sqRow("Beschreibung")
                 valuearray(i, 4) = sqRow("Categorie")
 
-                tax3 = 0
+                steuersatz = 0
 
-                netto = 0
-                tax3 = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
-                VALUEARRAY(I, 5) = TAX3
+                mwst = 0
+                steuersatz = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
+                valuearray(i, 5) = steuersatz
 
                 If sqRow("GeldIN") > 0 Then
-                    If tax3 > 0 Then netto = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
+                    If steuersatz > 0 Then mwst = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
                     valuearray(i, 7) = sqRow("GeldIn")
                     sumBuchungsbetrag = sumBuchungsbetrag + sqRow("GeldIN")
                 Else
                     If sqRow("GeldOut") > 0 Then
-                        If tax3 > 0 Then netto = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
+                        If steuersatz > 0 Then mwst = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
                         ' The one-column layout puts outgoing amounts in column H with a leading
                         ' minus. An entry with neither amount above zero leaves that cell empty.
                         valuearray(i, 7) = "-" & sqRow("GeldOut")
                         sumBuchungsbetrag = sumBuchungsbetrag - sqRow("GeldOut")
                     End If
                 End If
-                valuearray(i, 6) = netto
+                valuearray(i, 6) = mwst
 
                 valuearray(i, 8) = sumBuchungsbetrag
 
@@ -421,7 +416,6 @@ L0:
             '*******************CopyFile********************************************
             sumBuchungsbetrag = 0
             iRow = 0
-            iLineCountDiff = 0
 
             '!------------------Set ProgressBar-----------------------
             Frm01Main.ProgressBar1.Minimum = 1
@@ -453,27 +447,27 @@ L0:
                 sTXT = sqRow("Beschreibung")
                 sKategorie = sqRow("Categorie")
 
-                tax3 = 0
+                steuersatz = 0
 
-                netto = 0
+                mwst = 0
                 dGeldIn = 0
-                tax3 = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
-                dTax = tax3
+                steuersatz = IIf(Not IsDBNull(sqRow("tax")), sqRow("tax"), 0)
+                dTax = steuersatz
 
                 If sqRow("GeldIN") > 0 Then
-                    If tax3 > 0 Then netto = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
+                    If steuersatz > 0 Then mwst = sqRow("GeldIN") / (100 + sqRow("tax")) * sqRow("tax")
                     dGeldIn = sqRow("GeldIn")
 
                     sumBuchungsbetrag = sumBuchungsbetrag + sqRow("GeldIN")
                 Else
                     If sqRow("GeldOut") > 0 Then
-                        If tax3 > 0 Then netto = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
+                        If steuersatz > 0 Then mwst = -sqRow("GeldOut") / (100 + sqRow("tax")) * sqRow("tax")
                         ' The minus-prefixed string is converted back into the Double dGeldIn.
                         dGeldIn = "-" & sqRow("GeldOut")
                         sumBuchungsbetrag = sumBuchungsbetrag - sqRow("GeldOut")
                     End If
                 End If
-                dNetto = netto
+                dMwSt = mwst
 
                 dBuchungsbetrag = sumBuchungsbetrag
 
@@ -484,7 +478,7 @@ L0:
                 ' Ten positional values, matching the one-column template.
                 exccmd.CommandText = "Insert into [YourData$] Values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
                 exccmd.Parameters.Clear()
-                For Each oValue As Object In New Object() {CellValue, sDATUMD, sNUM, sTXT, sKategorie, CStr(dTax), CStr(dNetto), CStr(dGeldIn), CStr(dBuchungsbetrag), sNotizen}
+                For Each oValue As Object In New Object() {CellValue, sDATUMD, sNUM, sTXT, sKategorie, CStr(dTax), CStr(dMwSt), CStr(dGeldIn), CStr(dBuchungsbetrag), sNotizen}
                     exccmd.Parameters.AddWithValue("?", oValue)
                 Next
                 exccmd.ExecuteNonQuery()
