@@ -17,8 +17,6 @@ Module ModUmwandlung
     ''' </summary>
     Public Function ChangeApostroph(Apostroph) As Object    ' von ' zu ’                 '6.5.15
         If InStr(1, Apostroph, "'", vbBinaryCompare) > 0 Then
-            wo = InStr(1, Apostroph, "'", vbBinaryCompare)
-            ges = Len(Apostroph)
             Return Replace(Apostroph, "'", "’")
         Else
             Return IIf(Apostroph <> "", Apostroph, "")
@@ -40,7 +38,6 @@ Module ModUmwandlung
         Dim culture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
         ' Inverse of GetGlobalDate; anything but eight digits in that pattern throws a
         ' FormatException.
-        Dim datum As DateTime = DateTime.ParseExact(givenString, "yyyyMMdd", culture)
-        Return datum
+        Return DateTime.ParseExact(givenString, "yyyyMMdd", culture)
     End Function
 End Module
