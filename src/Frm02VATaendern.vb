@@ -10,7 +10,7 @@ Public Class Frm02VATaendern
 
     End Sub
 
-    Private Sub TxtBoxBuchtitel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBoxMWST.KeyPress
+    Private Sub TxtBoxMWST_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBoxMWST.KeyPress
 
 
         ' Enter saves, the same as the button.

@@ -31,7 +31,7 @@ Partial Class Frm04NewPW
         Me.ButCancel = New System.Windows.Forms.Button()
         Me.ButSave = New System.Windows.Forms.Button()
         Me.LblPWwiederholen = New System.Windows.Forms.Label()
-        Me.TBikPW = New System.Windows.Forms.TextBox()
+        Me.TBPWwiederholen = New System.Windows.Forms.TextBox()
         CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -123,17 +123,17 @@ Partial Class Frm04NewPW
         Me.LblPWwiederholen.Text = "LblPWwiederholen"
         Me.LblPWwiederholen.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'TBikPW
+        'TBPWwiederholen
         '
-        Me.TBikPW.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TBikPW.Location = New System.Drawing.Point(147, 89)
-        Me.TBikPW.MaxLength = 20
-        Me.TBikPW.Name = "TBikPW"
-        Me.TBikPW.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.TBikPW.Size = New System.Drawing.Size(141, 31)
-        Me.TBikPW.TabIndex = 1
-        Me.TBikPW.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.TBikPW.UseSystemPasswordChar = True
+        Me.TBPWwiederholen.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TBPWwiederholen.Location = New System.Drawing.Point(147, 89)
+        Me.TBPWwiederholen.MaxLength = 20
+        Me.TBPWwiederholen.Name = "TBPWwiederholen"
+        Me.TBPWwiederholen.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.TBPWwiederholen.Size = New System.Drawing.Size(141, 31)
+        Me.TBPWwiederholen.TabIndex = 1
+        Me.TBPWwiederholen.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.TBPWwiederholen.UseSystemPasswordChar = True
         '
         'Frm04NewPW
         '
@@ -141,7 +141,7 @@ Partial Class Frm04NewPW
         Me.BackColor = System.Drawing.Color.Yellow
         Me.ClientSize = New System.Drawing.Size(391, 130)
         Me.Controls.Add(Me.LblPWwiederholen)
-        Me.Controls.Add(Me.TBikPW)
+        Me.Controls.Add(Me.TBPWwiederholen)
         Me.Controls.Add(Me.LblUeberschr)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox1)
@@ -167,5 +167,5 @@ Partial Class Frm04NewPW
     Friend WithEvents ButCancel As Button
     Friend WithEvents ButSave As Button
     Friend WithEvents LblPWwiederholen As Label
-    Friend WithEvents TBikPW As TextBox
+    Friend WithEvents TBPWwiederholen As TextBox
 End Class

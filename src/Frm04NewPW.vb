@@ -2,7 +2,7 @@ Public Class Frm04NewPW
     Private Sub Frm04NewPW_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = GetCaption(idLang, "38")
         CaptionX(Me)
-        TBikPW.Text = ""
+        TBPWwiederholen.Text = ""
         TBnewPW.Text = ""
         TBnewPW.Select()
     End Sub
@@ -10,10 +10,10 @@ Public Class Frm04NewPW
     Private Sub TBnewPW_KeyDown(sender As Object, e As KeyEventArgs) Handles TBnewPW.KeyDown
         If e.KeyCode = Keys.Return Then
             e.SuppressKeyPress = True
-            TBikPW.Focus()
+            TBPWwiederholen.Focus()
         End If
     End Sub
-    Private Sub TBikPW_KeyDown(sender As Object, e As KeyEventArgs) Handles TBikPW.KeyDown
+    Private Sub TBikPW_KeyDown(sender As Object, e As KeyEventArgs) Handles TBPWwiederholen.KeyDown
         If e.KeyCode = Keys.Return Then
             e.SuppressKeyPress = True
             ButSave.Focus()
@@ -31,7 +31,7 @@ Public Class Frm04NewPW
             FrmXmessage.BackColor = Color.Red
             FrmXmessage.ShowDialog()
             TBnewPW.Focus()
-        ElseIf Len(Trim(TBikPW.Text)) = 0 Then
+        ElseIf Len(Trim(TBPWwiederholen.Text)) = 0 Then
             msg1 = ""
             msg2 = GetCaption(idLang, "MS39")
             msg3 = ""
@@ -40,8 +40,8 @@ Public Class Frm04NewPW
             FrmXmessage.ButLeft.Visible = False
             FrmXmessage.BackColor = Color.Red
             FrmXmessage.ShowDialog()
-            TBikPW.Focus()
-        ElseIf TBnewPW.Text <> TBikPW.Text Then
+            TBPWwiederholen.Focus()
+        ElseIf TBnewPW.Text <> TBPWwiederholen.Text Then
             msg1 = ""
             msg2 = GetCaption(idLang, "MS4")
             msg3 = ""
@@ -51,8 +51,8 @@ Public Class Frm04NewPW
             FrmXmessage.BackColor = Color.Red
             FrmXmessage.ShowDialog()
 
-            TBikPW.Focus()
-            TBikPW.SelectAll()
+            TBPWwiederholen.Focus()
+            TBPWwiederholen.SelectAll()
         Else
 
             'schreiben des neuen PW 

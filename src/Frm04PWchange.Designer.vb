@@ -24,7 +24,7 @@ Partial Class Frm04PWchange
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm04PWchange))
         Me.LblPWwiederholen = New System.Windows.Forms.Label()
-        Me.TBikPW = New System.Windows.Forms.TextBox()
+        Me.TBPWwiederholen = New System.Windows.Forms.TextBox()
         Me.LblUeberschr = New System.Windows.Forms.Label()
         Me.LblNewPW = New System.Windows.Forms.Label()
         Me.TBnewPW = New System.Windows.Forms.TextBox()
@@ -48,17 +48,17 @@ Partial Class Frm04PWchange
         Me.LblPWwiederholen.Text = "LblPWwiederholen"
         Me.LblPWwiederholen.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'TBikPW
+        'TBPWwiederholen
         '
-        Me.TBikPW.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TBikPW.Location = New System.Drawing.Point(147, 127)
-        Me.TBikPW.MaxLength = 20
-        Me.TBikPW.Name = "TBikPW"
-        Me.TBikPW.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.TBikPW.Size = New System.Drawing.Size(141, 31)
-        Me.TBikPW.TabIndex = 2
-        Me.TBikPW.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.TBikPW.UseSystemPasswordChar = True
+        Me.TBPWwiederholen.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TBPWwiederholen.Location = New System.Drawing.Point(147, 127)
+        Me.TBPWwiederholen.MaxLength = 20
+        Me.TBPWwiederholen.Name = "TBPWwiederholen"
+        Me.TBPWwiederholen.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.TBPWwiederholen.Size = New System.Drawing.Size(141, 31)
+        Me.TBPWwiederholen.TabIndex = 2
+        Me.TBPWwiederholen.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.TBPWwiederholen.UseSystemPasswordChar = True
         '
         'LblUeberschr
         '
@@ -167,7 +167,7 @@ Partial Class Frm04PWchange
         Me.Controls.Add(Me.LblOldPW)
         Me.Controls.Add(Me.TBoldPW)
         Me.Controls.Add(Me.LblPWwiederholen)
-        Me.Controls.Add(Me.TBikPW)
+        Me.Controls.Add(Me.TBPWwiederholen)
         Me.Controls.Add(Me.LblUeberschr)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox1)
@@ -187,7 +187,7 @@ Partial Class Frm04PWchange
     End Sub
 
     Friend WithEvents LblPWwiederholen As Label
-    Friend WithEvents TBikPW As TextBox
+    Friend WithEvents TBPWwiederholen As TextBox
     Friend WithEvents LblUeberschr As Label
     Friend WithEvents PictureBox2 As PictureBox
     Friend WithEvents PictureBox1 As PictureBox

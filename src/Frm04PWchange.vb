@@ -4,7 +4,7 @@ Public Class Frm04PWchange
         Text = GetCaption(idLang, "38")   'wechseln passwort change
         CaptionX(Me)
         TBnewPW.Text = ""
-        TBikPW.Text = ""
+        TBPWwiederholen.Text = ""
         TBoldPW.Text = ""
         TBoldPW.Select()
     End Sub
@@ -32,12 +32,12 @@ Public Class Frm04PWchange
     Private Sub TBnewPW_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBnewPW.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
-            TBikPW.Focus()
+            TBPWwiederholen.Focus()
         End If
     End Sub
-    Private Sub TBikPW_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBikPW.KeyDown
+    Private Sub TBikPW_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBPWwiederholen.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If TBnewPW.Text = TBikPW.Text Then
+            If TBnewPW.Text = TBPWwiederholen.Text Then
                 e.SuppressKeyPress = True
                 ButSave.Focus()
             Else
@@ -61,7 +61,7 @@ Public Class Frm04PWchange
             Exit Sub
         End If
 
-        If TBnewPW.Text <> TBikPW.Text Then
+        If TBnewPW.Text <> TBPWwiederholen.Text Then
             msg1 = ""
             msg2 = GetCaption(idLang, "MS39")    'bitte neues passwort korrekt wiederholen
             msg3 = ""

@@ -1,6 +1,6 @@
 Public Class Frm04PWstart
 
-    Private Sub Frm04NewPW_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Frm04PWstart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = GetCaption(idLang, "38")
         CaptionX(Me)
         TBPW.Text = ""

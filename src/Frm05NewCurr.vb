@@ -2,7 +2,7 @@ Public Class Frm05NewCurr
 
     Private Sub Frm05NewCurr_Load(sender As Object, e As EventArgs) Handles Me.Load
         Text = GetCaption(idLang, "38")
-        Label1.Text = GetCaption(idLang, "CurN") & " " & GetCaption(idLang, CStr(19))
+        Label1.Text = GetCaption(idLang, "CurN") & " " & GetCaption(idLang, "19")
         ButOK.Text = GetCaption(idLang, "b017")
         ' SelectAll makes typing replace the preloaded code instead of appending to it.
         TxtCurr.Text = Curr

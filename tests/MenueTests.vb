@@ -185,7 +185,7 @@ Public Class MenueTests
         Dim sperre = Sperren(a), gesperrt As String = Nothing
         Using t = Antworten(Function() Forms.Frm04NewPW, Sub(f)
                                                            Forms.Frm04NewPW.TBnewPW.Text = "geheim"
-                                                           Forms.Frm04NewPW.TBikPW.Text = "geheim"
+                                                           Forms.Frm04NewPW.TBPWwiederholen.Text = "geheim"
                                                            Using m = MeldungBestaetigen(), b = MsgBoxBestaetigen()
                                                                Forms.Frm04NewPW.ButSave.PerformClick()
                                                                gesperrt = pws
@@ -222,7 +222,7 @@ Public Class MenueTests
                                                                   Assert.True(Forms.Frm04PWchange.Visible)
                                                                   Forms.Frm04PWchange.TBoldPW.Text = "falsch"
                                                                   Forms.Frm04PWchange.TBnewPW.Text = "neu"
-                                                                  Forms.Frm04PWchange.TBikPW.Text = "neu"
+                                                                  Forms.Frm04PWchange.TBPWwiederholen.Text = "neu"
                                                                   Forms.Frm04PWchange.ButSave.Focus()
                                                                   Forms.Frm04PWchange.ButSave.PerformClick()
                                                                   ' The right old password, but the book is locked by another program.
