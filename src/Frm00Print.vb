@@ -72,13 +72,13 @@ Public Class Frm00Print
         U_Kategorie = New ReportParameter("U_Kategorie", GetCaption(idLang, "54"))
         U_MWSt = New ReportParameter("U_MWSt", MWStBez)
         U_Betrag = New ReportParameter("U_Betrag", GetCaption(idLang, "R27"))
-        Dim dummyTxt As String
+        Dim AnzeigeAnfang As String
         ' When the opening balance is 0, both the caption and the amount get a single space, so
         ' that line stays blank in the report.
-        dummyTxt = CStr(IIf(A_Bestand <> 0, GetCaption(idLang, "R30") & " " & CStr(DatEnde), " "))
-        prmTxtAnfBest = New ReportParameter("prmTxtAnfBest", dummyTxt) 'Anzeige Anfangsbestand
-        dummyTxt = CStr(IIf(A_Bestand <> 0, Format(A_Bestand, "#,##0.00 ") & Curr, " "))
-        prmBetrAnfBest = New ReportParameter("prmBetrAnfBest", dummyTxt) 'Anzeige Anfangsbestand
+        AnzeigeAnfang = CStr(IIf(A_Bestand <> 0, GetCaption(idLang, "R30") & " " & CStr(DatEnde), " "))
+        prmTxtAnfBest = New ReportParameter("prmTxtAnfBest", AnzeigeAnfang) 'Anzeige Anfangsbestand
+        AnzeigeAnfang = CStr(IIf(A_Bestand <> 0, Format(A_Bestand, "#,##0.00 ") & Curr, " "))
+        prmBetrAnfBest = New ReportParameter("prmBetrAnfBest", AnzeigeAnfang) 'Anzeige Anfangsbestand
         prmTxtEndBest = New ReportParameter("prmTxtEndBest", GetCaption(idLang, "R31") & " " & CStr(DatEndBericht))
         prmBetrEndBest = New ReportParameter("prmBetrEndBest", Format(E_Bestand, "#,##0.00 ") & Curr)
         prmCurr = New ReportParameter("prmCurr", Curr)

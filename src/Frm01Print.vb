@@ -62,7 +62,7 @@ Public Class Frm01Print
     Public Sub Report02()
 
         Dim RepDat As DateTime
-        Dim DblDisplay_A As String
+        Dim AnzeigeAnfang As String
 
         ' Clears the previous report definition, data sources and parameters before this report is
         ' set up again.
@@ -105,11 +105,11 @@ Public Class Frm01Print
 
         ' With no opening balance, both its label and its amount are printed as a single space, so
         ' the line appears empty.
-        DblDisplay_A = IIf(A_Bestand <> 0.0, GetCaption(idLang, "R30") & " " & DatEnde, " ")
-        prmTxtAnfBest = New ReportParameter("prmTxtAnfBest", DblDisplay_A)
+        AnzeigeAnfang = IIf(A_Bestand <> 0.0, GetCaption(idLang, "R30") & " " & DatEnde, " ")
+        prmTxtAnfBest = New ReportParameter("prmTxtAnfBest", AnzeigeAnfang)
 
-        DblDisplay_A = IIf(A_Bestand <> 0.0, Format(A_Bestand, "#,##0.00 ") & Curr, " ")
-        prmBetrAnfBest = New ReportParameter("prmBetrAnfBest", DblDisplay_A)
+        AnzeigeAnfang = IIf(A_Bestand <> 0.0, Format(A_Bestand, "#,##0.00 ") & Curr, " ")
+        prmBetrAnfBest = New ReportParameter("prmBetrAnfBest", AnzeigeAnfang)
 
         prmTxtEndBest = New ReportParameter("prmTxtEndBest", GetCaption(idLang, "R31") & " " & DatEndBericht)
         prmBetrEndBest = New ReportParameter("prmBetrEndBest", Format(E_Bestand, "#,##0.00 ") & Curr)
