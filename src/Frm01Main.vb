@@ -323,18 +323,18 @@ Partial Public Class Frm01Main
             .RowCount = 1
             .Columns(0).HeaderText = "ID"
             .Columns(1).HeaderText = GetCaption(idLang, "l119")  ' "Datum"
-            .Columns(2).HeaderText = GetCaption(idLang, 40) ' "Zahlung"
-            .Columns(3).HeaderText = GetCaption(idLang, 41) ' "Beleg-Nr"
-            .Columns(4).HeaderText = GetCaption(idLang, 54) ' "Konto"
+            .Columns(2).HeaderText = GetCaption(idLang, 40) ' "Beleg-Nr."
+            .Columns(3).HeaderText = GetCaption(idLang, 41) ' "Beschreibung"
+            .Columns(4).HeaderText = GetCaption(idLang, 54) ' "Kategorie"
             .Columns(5).HeaderText = "%"
             .Columns(5).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter     ' Spaltenköpfe zentrieren
             .Columns(6).HeaderText = MWStBez
             .Columns(6).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
             .Columns(7).HeaderText = GetCaption(idLang, "Lagin")
             .Columns(7).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns(8).HeaderText = GetCaption(idLang, 44) ' "Einnahme"
+            .Columns(8).HeaderText = GetCaption(idLang, 44) ' "Ausgabe"
             .Columns(8).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns(9).HeaderText = GetCaption(idLang, 45) ' "Ausgabe"
+            .Columns(9).HeaderText = GetCaption(idLang, 45) ' "Bestand"
             .Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         End With
         FillG1()
