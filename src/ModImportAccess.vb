@@ -109,7 +109,7 @@ wieder7:
         Dim GeldOut As String
         Dim Datum As String
         Dim Text2 As String
-        Dim taxi As String
+        Dim steuersatz As String
 
         Dim ATdv As New DataView(AccT)
 
@@ -119,8 +119,8 @@ wieder7:
         Frm01Main.ProgressBar1.Value = 0
         Frm01Main.ProgressBar1.Visible = True
 
-        Dim antz As Integer = ATdv.Count
-        If antz > 0 Then
+        Dim anzahl As Integer = ATdv.Count
+        If anzahl > 0 Then
             ' The file was encrypted by ChangePassword, so the password must be set before Open.
             SQLconn4.SetPassword(DbPw)
             SQLconn4.Open()
@@ -132,7 +132,7 @@ wieder7:
             ' responsive during long imports.
             Dim ProgressCount As Integer = 300
 
-            For ll As Integer = 0 To antz - 1
+            For ll As Integer = 0 To anzahl - 1
                 Datum = GetGlobalDate(ATdv(zaehl)("date"))
                 Geldin = ChangeKomma(ATdv(zaehl)("in").ToString)
                 GeldOut = ChangeKomma(ATdv(zaehl)("out").ToString)
@@ -145,9 +145,9 @@ wieder7:
                 End If
                 ' A null tax is stored as "0".
                 If IsDBNull(ATdv(zaehl)("tax")) Then
-                    taxi = "0"
+                    steuersatz = "0"
                 Else
-                    taxi = ATdv(zaehl)("tax")
+                    steuersatz = ATdv(zaehl)("tax")
                 End If
 
                 ' Text2 goes into Categorie. Categorie2, cdb1 and cdb2 stay null.
@@ -161,7 +161,7 @@ wieder7:
                 sqlite_Cmd.Parameters.AddWithValue("@sTXT", ATdv(zaehl)("sTXT").ToString)
                 sqlite_Cmd.Parameters.AddWithValue("@text", ATdv(zaehl)("text").ToString)
                 sqlite_Cmd.Parameters.AddWithValue("@text2", Text2)
-                sqlite_Cmd.Parameters.AddWithValue("@tax", taxi)
+                sqlite_Cmd.Parameters.AddWithValue("@tax", steuersatz)
                 sqlite_Cmd.Parameters.AddWithValue("@in", Geldin)
                 sqlite_Cmd.Parameters.AddWithValue("@out", GeldOut)
                 Try
@@ -191,7 +191,7 @@ wieder7:
         Dim gesamtKontoAnfang As Double
         Dim CheckDate As Integer
         Dim KeinGeld As Integer
-        Dim Kindduplikat As String
+        Dim Kind As String
         Dim idLang As String
 
 
@@ -207,9 +207,9 @@ wieder7:
         ' Older Access files have fewer Besitzer columns, so each field past a given column count
         ' falls back to a default.
         If dr.FieldCount < 10 Then
-            Kindduplikat = "Cash-Book"
+            Kind = "Cash-Book"
         Else
-            Kindduplikat = dr.Item("Kind")
+            Kind = dr.Item("Kind")
         End If
         If dr.FieldCount < 11 Then
             gesamtKontoAnfang = 0
@@ -260,7 +260,7 @@ wieder7:
         ' The Regnumber value is stored in the Waehrung column.
         sqlite_Cmd.Parameters.AddWithValue("@waehrung", dr.Item("Regnumber").ToString)
         sqlite_Cmd.Parameters.AddWithValue("@pws", dr.Item("Pws").ToString)
-        sqlite_Cmd.Parameters.AddWithValue("@kind", Kindduplikat)
+        sqlite_Cmd.Parameters.AddWithValue("@kind", Kind)
         sqlite_Cmd.Parameters.AddWithValue("@register", CStr(gesamtKontoAnfang))
         sqlite_Cmd.Parameters.AddWithValue("@idlang", idLang)
         sqlite_Cmd.Parameters.AddWithValue("@checkDate", CStr(CheckDate))
